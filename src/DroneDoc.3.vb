@@ -140,7 +140,7 @@ Partial Public Class DroneDoc
     Public Function Get_HWID() As String
         Dim ComputerInfo2 As New ClsComputerInfo2(), Donnes As String, SN As String
         Dim HDD_SN As String = ComputerInfo2.GetProcessorId
-        SN = ComputerInfo2.GetVolumeSerial(System.Environment.SystemDirectory.Substring(0, 1))
+        SN = ComputerInfo2.GetVolumeSerial(Strings.Left(System.Environment.SystemDirectory, 1))
         Dim Mother_SN As String = ComputerInfo2.GetMotherBoardID
         Donnes = HDD_SN & SN & Mother_SN
         Return Donnes

@@ -15,7 +15,6 @@ Partial Public Class DroneDoc
 
 #Region "Global variables LTC Extractor"
     'Delegates for own Video2PNG and CMDTest
-    Private Delegate Sub CMDTest_LogDelegate(message As String, addDateTime As Boolean)
 
 #End Region
 #Region "Global variables Video2PNG_R"

@@ -15,7 +15,7 @@ Partial Public Class OnlineActivation
         Dim proID As String = inf.GetProcessorId
         ' The volume is the drive letter of the system directory, e.g. "C:\Windows\system32" gives
         ' "C".
-        Dim volID As String = inf.GetVolumeSerial(Environment.SystemDirectory.Substring(0, 1))
+        Dim volID As String = inf.GetVolumeSerial(Strings.Left(Environment.SystemDirectory, 1))
         Dim motherID As String = inf.GetMotherBoardID
         ' The parts are joined with no separator. Changing which parts are used, or their order,
         ' gives a different ID for the same machine.

@@ -1,0 +1,47 @@
+Imports DroneDocPro.DDocCrypt
+Imports Settings = DroneDocPro.My.MySettings
+
+Public Class StartTests
+
+    ''' <summary>The main form as the program starts it: the default instance, shown.</summary>
+    Public Shared Function StartMainForm() As DroneDoc
+        Dim main As DroneDoc = DroneDocPro.My.MyProject.Forms.DroneDoc
+        main.Show()
+        Check(WaitFor(Function() main.START_BTN.Enabled), "the command prompt test enables START")
+        Return main
+    End Function
+
+    Public Sub MainFormLoadsSavedSettings()
+        Settings.Default.CodecSetting = "DNxHD 185X - 10-bit"
+        Settings.Default.FramerateSetting = "50p"
+        Settings.Default.P2ISetting = "BLEND (med.)"
+        Settings.Default.INOUTFPS = 1
+        Settings.Default.Save()
+        Dim main As DroneDoc = StartMainForm()
+        Check(main.CodecCB.SelectedItem.ToString = "MOV DNxHD 185X - 10-bit", "a saved codec without the MOV prefix is found")
+        Check(main.OUT_FPS_LBL.Text = "50p" And main.P2I_LBL.Text = "BLEND (med.)", "rate and P2I mode shown")
+        Check(main.INUTFPS_SET.SelectedIndex = 1, "input-fps mode")
+        Check(main.OutPath_TB.Text = My.Computer.FileSystem.SpecialDirectories.Desktop, "an empty output folder falls back to the desktop")
+        Check(main.Activation_LBL.Text.StartsWith("DEMO"), "no lic.data means DEMO")
+    End Sub
+
+    Public Sub ComboChangeIsSavedAndReloaded()
+        Dim main As DroneDoc = StartMainForm()
+        main.OUT_FPS.SelectedItem = "--------"
+        Check(main.OUT_FPS.SelectedItem.ToString = "30i", "the divider steps back to the entry above")
+        main.ColorDepth_CB.SelectedIndex = 1
+        Settings.Default.Reload()
+        Check(Settings.Default.FramerateSetting = "30i", "rate saved")
+        Check(Settings.Default.ColorDepthSetting = "Force selected Codec Preset", "colour depth saved")
+    End Sub
+
+    Public Sub AesRoundTripAndWhatCannotBeDecrypted()
+        Dim secret As String = AESCrypter.AES_Encrypt("01.02.2026 10:00", "key one")
+        Check(secret = AESCrypter.AES_Encrypt("01.02.2026 10:00", "key one"), "the same text and key give the same Base64")
+        Check(AESCrypter.AES_Decrypt(secret, "key one") = "01.02.2026 10:00", "round trip")
+        Check(AESCrypter.AES_Decrypt(secret, "key two") <> "01.02.2026 10:00", "another key does not decrypt it")
+        Check(AESCrypter.AES_Decrypt("", "key one") = "", "an empty text gives an empty string")
+        Check(AESCrypter.AES_Decrypt("not base64!", "key one") = "", "no Base64 gives an empty string")
+    End Sub
+
+End Class
