@@ -9,11 +9,11 @@ dotnet build "$target" -nologo -v q
 app=$PWD/src/bin/Debug/net48
 tools=$PWD/stubs/StandIns/bin/Debug/net48
 mkdir -p "$tools/path"
-for name in cmd ltcdump explorer.exe; do install -m 755 "$tools/StandIns.exe" "$tools/path/$name"; done
-# ffmpeg, bmxtranswrap and the updater beside the program (and the tests), where the code looks
+for name in cmd explorer.exe; do install -m 755 "$tools/StandIns.exe" "$tools/path/$name"; done
+# ffmpeg, bmxtranswrap, ltcdump and the updater beside the program (and the tests), where the code looks
 for dir in "$app" "$PWD/tests/bin/Debug/net48"; do
     [ -d "$dir" ] || continue
-    for name in bmxtranswrap DroneDocProUpdater.exe; do install -m 755 "$tools/StandIns.exe" "$dir/$name"; done
+    for name in bmxtranswrap ltcdump DroneDocProUpdater.exe; do install -m 755 "$tools/StandIns.exe" "$dir/$name"; done
     ln -sf "$(command -v ffmpeg)" "$dir/ffmpeg"
 done
 export PATH="$tools/path:$PATH" MONO_IOMAP=all

@@ -274,7 +274,7 @@ Partial Public Class DroneDoc
     ''' CMDTest_CurrentLine can report the right result.
     ''' </summary>
     Private Sub TestCMDProcess(ByVal BM As Boolean)
-        Using proc As New Process
+        Dim proc As New Process ' not disposed: under Mono that ends the output events
             AddHandler proc.ErrorDataReceived, AddressOf Process_CMDTest_OutputData
             AddHandler proc.OutputDataReceived, AddressOf Process_CMDTest_OutputData
             With proc.StartInfo
@@ -314,7 +314,6 @@ Partial Public Class DroneDoc
             End If
             proc.BeginErrorReadLine()
             proc.BeginOutputReadLine()
-        End Using
     End Sub
     Private Delegate Sub CMDTest_LogDelegate(ByVal message As String, ByVal addDateTime As Boolean)
     ''' <summary>

@@ -28,7 +28,7 @@ Partial Public Class DroneDoc
             End If
         End If
 
-        Using ffProcess As New Process()
+        Dim ffProcess As New Process() ' not disposed: under Mono that ends the output events
 
             AddHandler ffProcess.ErrorDataReceived, AddressOf Process_OutputDataReceived_R
             AddHandler ffProcess.OutputDataReceived, AddressOf Process_OutputDataReceived_R
@@ -771,7 +771,6 @@ HARD_DROP:
             End If
 
             ffProcess.BeginErrorReadLine()
-        End Using
     End Sub
 
 End Class

@@ -305,7 +305,7 @@ Partial Public Class DroneDoc
                     counterLTC = 1
                     LIST_NEW_MEDIA_FILE(NewInFiles.Items(0).ToString, CMDMode)
 
-                ElseIf FoundItem.SubItems(1).Text & "\" & FoundItem.SubItems(0).Text = NewInFiles.Items(0).ToString And FoundItem.SubItems(12).Text = "READY" Then
+                ElseIf IO.Path.Combine(FoundItem.SubItems(1).Text, FoundItem.SubItems(0).Text) = NewInFiles.Items(0).ToString And FoundItem.SubItems(12).Text = "READY" Then
                     If Not Automode Then
 
                         MsgBox("The file " & NewInFiles.Items(0).ToString & " is already listed." & vbCrLf & vbCrLf & "Double file will be skipped!", MsgBoxStyle.OkOnly, "Double file will be skipped!")
@@ -410,7 +410,7 @@ Partial Public Class DroneDoc
 
                 WriteTextfileCMD(Application.UserAppDataPath, "ffmpeg_cmd.bat", tmplcmdline & Environment.NewLine & ">&2 echo FERTIG")
                 Threading.Thread.Sleep(100)
-                Using process As New Process()
+                Dim process As New Process() ' not disposed: under Mono that ends the output events
                     AddHandler process.ErrorDataReceived, AddressOf Process_OutputDataReceived_L
                     AddHandler process.OutputDataReceived, AddressOf Process_OutputDataReceived_L
                     With process.StartInfo
@@ -426,10 +426,9 @@ Partial Public Class DroneDoc
                     process.Start()
                     process.BeginErrorReadLine()
                     process.BeginOutputReadLine()
-                End Using
             Else
 
-                Using process As New Process()
+                Dim process As New Process() ' not disposed: under Mono that ends the output events
                     AddHandler process.ErrorDataReceived, AddressOf Process_OutputDataReceived_L
                     AddHandler process.OutputDataReceived, AddressOf Process_OutputDataReceived_L
                     With process.StartInfo
@@ -462,7 +461,6 @@ Partial Public Class DroneDoc
                     process.BeginErrorReadLine()
                     process.BeginOutputReadLine()
 
-                End Using
             End If
         End If
     End Sub
@@ -505,5 +503,184 @@ Partial Public Class DroneDoc
         CheckV2I_CurrentLine_L(LB_GetInfos.Items(LB_GetInfos.Items.Count - 1))
     End Sub
 
+    Dim TMP_BitDepth As String = "8"
+    Dim TMP_AudioTrack As Integer = -1
+    Dim TMP_CrestFactor As Double = 0
+
+    ''' <summary>
+    ''' Reads one line of the probe (ffmpeg through cmd) of the clip in NewInFiles(0): the first video
+    ''' stream gives size, fps x1000, field order and bit depth; a timecode line the embedded TC; the
+    ''' astats lines of each audio track whether it carries LTC (a square wave of about 2 kbit/s: a
+    ''' crest factor near 1 and steady zero crossings). FERTIG finishes the clip.
+    ''' </summary>
+    Public Sub CheckV2I_CurrentLine_L(TheLine As String)
+        If TheLine = Nothing Then Exit Sub
+        Dim found As Match
+        If isfirstVStreamInfo And TheLine.Contains("Stream #") And TheLine.Contains(": Video:") Then
+            isfirstVStreamInfo = False
+            TMP_AudioTrack = -1
+            found = Regex.Match(TheLine, ", (\d{2,5})x(\d{2,5})")
+            If found.Success Then
+                TMP_Width = CInt(found.Groups(1).Value)
+                TMP_Height = CInt(found.Groups(2).Value)
+            End If
+            found = Regex.Match(TheLine, "([\d.]+) (fps|tbr)")
+            If found.Success Then
+                Dim rate As Double = Double.Parse(found.Groups(1).Value, CultureInfo.InvariantCulture)
+                ' 23.98, 29.97 and 59.94 are NTSC rates: 24000/1001 gives 23976.
+                If Math.Abs(rate - Math.Round(rate)) > 0.001 Then rate = Math.Round(rate * 1.001) / 1.001
+                TMP_FPS = Math.Floor(rate * 1000 + 0.1)
+            End If
+            If TheLine.Contains("bottom") Then
+                TMP_Interlaced = 2
+            ElseIf TheLine.Contains("top") Then
+                TMP_Interlaced = 1
+            Else
+                TMP_Interlaced = 0
+            End If
+            ' The pixel format follows the codec: yuv420p is 8 bit, yuv422p10le 10 bit.
+            found = Regex.Match(TheLine, "Video: [^,]+, [a-z0-9]*?p(\d{2})?(le|be)?\b")
+            TMP_BitDepth = If(found.Groups(1).Value <> "", CInt(found.Groups(1).Value).ToString, "8")
+        End If
+        found = Regex.Match(TheLine, "^\s*timecode\s*:\s*(\d\d:\d\d:\d\d[:;.]\d\d)")
+        If found.Success And TMP_TC = "00:00:00:00" Then TMP_TC = found.Groups(1).Value
+        If TheLine.Contains("Parsed_astats") Then
+            If TheLine.EndsWith("] Channel: 1") Then TMP_AudioTrack += 1
+            found = Regex.Match(TheLine, "\] (Crest factor|Zero crossings rate): ([\d.]+)")
+            If found.Success Then
+                Dim value As Double = Double.Parse(found.Groups(2).Value, CultureInfo.InvariantCulture)
+                If found.Groups(1).Value = "Crest factor" Then
+                    TMP_CrestFactor = value
+                ElseIf Not LTC_detected And TMP_CrestFactor > 0 And TMP_CrestFactor < 1.3 And value > 0.02 And value < 0.2 Then
+                    LTC_detected = True
+                    TMP_LTC_TRACKNO = TMP_AudioTrack
+                End If
+            End If
+        End If
+        If TheLine.Contains("FERTIG") Then
+            If LTC_detected Then
+                ReadAudioTC(NewInFiles.Items(0).ToString, TMP_LTC_TRACKNO)
+            Else
+                FinishNewMediaFile()
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Adds the probed clip to FileList with the 18 columns that the rest of the program reads, then
+    ''' imports the next file. Start TC: embedded, Sony XML, XMP sidecar, LTC, else none.
+    ''' </summary>
+    Private Sub FinishNewMediaFile()
+        Dim Videofile As String = NewInFiles.Items(0).ToString
+        Dim Listrow(17) As String
+        Listrow(0) = System.IO.Path.GetFileName(Videofile)
+        Listrow(1) = FileIO.FileSystem.GetFileInfo(Videofile).DirectoryName
+        If TMP_TC <> "00:00:00:00" Then
+            Listrow(2) = TMP_TC
+            Listrow(3) = "EMBEDDED"
+        Else
+            ' Each sidecar reader sets tmp_xmp when it found a timecode.
+            Dim SonyTC As TimeSpan = MMFunctions.XMLReader_SonyBPAV(Videofile, TMP_FPS / 1000)
+            If tmp_xmp Then
+                Listrow(2) = MMFunctions.TimecodeFromMilliseconds(SonyTC.TotalMilliseconds, TMP_FPS)
+                Listrow(3) = "XML"
+            Else
+                Listrow(2) = MMFunctions.READ_XMP_Sidecard(Videofile)
+                Listrow(3) = "XMP"
+                If Not tmp_xmp And TMP_LTC <> "" Then
+                    Listrow(2) = TMP_LTC
+                    Listrow(3) = "LTC"
+                ElseIf Not tmp_xmp Then
+                    Listrow(2) = "00:00:00:00"
+                    Listrow(3) = "NO TC FOUND"
+                End If
+            End If
+        End If
+        Listrow(4) = TMP_Width
+        Listrow(5) = TMP_Height
+        Listrow(6) = TMP_FPS
+        Listrow(7) = MMFunctions.TimecodeFromMilliseconds(New MediaInfoDotNet.MediaFile(Videofile).Video.Item(0).Duration, TMP_FPS)
+        Listrow(8) = If(TMP_Interlaced = 2, "iUFF", If(TMP_Interlaced = 1, "iOFF", "p"))
+        Listrow(9) = (TMP_FPS / 1000).ToString("0.###", CultureInfo.InvariantCulture) & Listrow(8).Substring(0, 1)
+        Listrow(10) = TMP_BitDepth
+        Listrow(12) = "READY"
+        Listrow(13) = ""
+        Listrow(14) = MMFunctions.FramesFromTC(Listrow(7), TMP_FPS)
+        Dim lvitem As New ListViewItem(Listrow)
+        FileList.Items.Add(lvitem)
+        ShowCorrectEffects(lvitem)
+        RefreshTheCounters()
+        NewInFiles.Items.RemoveAt(0)
+        ImportANewFile()
+    End Sub
+
+    ''' <summary>
+    ''' ffmpeg writes the LTC track to a temporary WAV and ltcdump reads it; the lines go to
+    ''' ReadAudioTC_LB, whose handler takes the first timecode and finishes the clip.
+    ''' </summary>
+    Private Sub ReadAudioTC(Videofile As String, Track As String)
+        ReadAudioTC_LB.Items.Clear()
+        is_FIRST_LTC = True
+        firstLTC_Fertig = False
+        Dim WavFile As String = Application.UserAppDataPath & "\ltc_track.wav"
+        Dim process As New Process() ' not disposed: under Mono that ends the output events
+            AddHandler process.ErrorDataReceived, AddressOf Process_OutputDataReceived_LTC
+            AddHandler process.OutputDataReceived, AddressOf Process_OutputDataReceived_LTC
+            With process.StartInfo
+                .FileName = "cmd"
+                .CreateNoWindow = True
+                .UseShellExecute = False
+                .StandardErrorEncoding = System.Text.Encoding.GetEncoding(437)
+                .StandardOutputEncoding = System.Text.Encoding.GetEncoding(437)
+                .RedirectStandardInput = True
+                .RedirectStandardError = True
+                .RedirectStandardOutput = True
+            End With
+            process.Start()
+            Using SW As New IO.StreamWriter(process.StandardInput.BaseStream, System.Text.Encoding.GetEncoding(437))
+                SW.AutoFlush = True
+                SW.WriteLine("""" & Application.StartupPath & "\ffmpeg"" -nostdin -y -i """ & Videofile & """ -map 0:a:" & Track & " -ac 1 -ar 48000 -c:a pcm_s16le -t 5 """ & WavFile & """")
+                SW.WriteLine("""" & Application.StartupPath & "\ltcdump"" """ & WavFile & """")
+                SW.WriteLine(">&2 echo FERTIG")
+            End Using
+            process.BeginErrorReadLine()
+            process.BeginOutputReadLine()
+    End Sub
+
+    Private Sub AppendLogLine_LTC(message As String, Optional addDateTime As Boolean = False)
+        If message = Nothing Then Exit Sub
+        Try
+            If ReadAudioTC_LB.InvokeRequired Then
+                ReadAudioTC_LB.Invoke(New LogDelegate_LTC(AddressOf AppendLogLine_LTC), message, addDateTime)
+            Else
+                ReadAudioTC_LB.Items.Add(message)
+                ReadAudioTC_LB.SelectedIndex = ReadAudioTC_LB.Items.Count - 1
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub Process_OutputDataReceived_LTC(sender As Object, e As DataReceivedEventArgs)
+        AppendLogLine_LTC(e.Data)
+    End Sub
+
+    ''' <summary>
+    ''' ltcdump lines hold the user bits, the timecode, "|" and the frame's first and last sample.
+    ''' </summary>
+    Private Sub ReadAudioTC_LB_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ReadAudioTC_LB.SelectedIndexChanged
+        If ReadAudioTC_LB.Items.Count = 0 Then Exit Sub
+        Dim TheLine As String = ReadAudioTC_LB.Items(ReadAudioTC_LB.Items.Count - 1)
+        counterLTC += 1
+        Dim found As Match = Regex.Match(TheLine, "^\s*[0-9a-fA-F]{8}\s+(\d\d:\d\d:\d\d[:;.]\d\d)")
+        If found.Success And is_FIRST_LTC Then
+            is_FIRST_LTC = False
+            TMP_LTC = found.Groups(1).Value
+        End If
+        ' The first timecode finishes the clip; FERTIG does when none was decoded.
+        If (TMP_LTC <> "" Or TheLine.Contains("FERTIG")) And Not firstLTC_Fertig Then
+            firstLTC_Fertig = True
+            FinishNewMediaFile()
+        End If
+    End Sub
 
 End Class

@@ -63,6 +63,11 @@ Partial Public Class DroneDoc
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        ' The hidden log lists get their handles here, so that under Mono too (where InvokeRequired
+        ' does not ask the parent form) the process output is handed to this thread.
+        For Each LogList As ListBox In {CMDTEST_GetInfos, LB_GetInfos, ReadAudioTC_LB, Video2PNG_R}
+            LogList.Handle.ToString()
+        Next
     End Sub
 
 End Class

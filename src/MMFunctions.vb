@@ -226,7 +226,7 @@ NoLongerNecessary:
                             If .AttributeCount > 0 Then
                                 Do While .MoveToNextAttribute()
                                     If .Name = "xmpDM:timeFormat" Then
-                                        raten = CDbl(Replace(.Value, "Timecode", ""))
+                                        raten = Val(Replace(.Value, "Timecode", ""))
                                     ElseIf .Name = "xmpDM:timeValue" Then
                                         TCstring = .Value
                                         DroneDoc.tmp_xmp = True

@@ -1,7 +1,3 @@
-Partial Public Class DroneDoc
-    Public Sub CheckV2I_CurrentLine_L(TheLine As String)
-    End Sub
-End Class
 Public Class Filewatcher
     Inherits System.Windows.Forms.Form
     Public FilesList As New ListView, Log As New ListBox, WatchFolder_TB As New TextBox, WatchFolderOut_TB As New TextBox, NotifyIcon1 As New NotifyIcon, Session As String

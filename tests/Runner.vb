@@ -10,8 +10,8 @@ Module Runner
         Dim passed As Integer = 0, failed As Integer = 0
         For Each fixture In GetType(Runner).Assembly.GetTypes().Where(Function(t) t.Name.EndsWith("Tests")).OrderBy(Function(t) t.Name)
             For Each test In fixture.GetMethods(BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.DeclaredOnly)
-                If args.Length > 0 AndAlso Not test.Name.Contains(args(0)) Then Continue For
-                Global.DroneDocPro.My.MySettings.Default.Reset()
+                If args.Length > 0 AndAlso Not (fixture.Name & "." & test.Name).Contains(args(0)) Then Continue For
+                ResetSettings()
                 Try
                     test.Invoke(Activator.CreateInstance(fixture), Nothing)
                     passed += 1
@@ -29,6 +29,15 @@ Module Runner
         Return If(failed = 0, 0, 1)
     End Function
 
+    ''' <summary>Every setting back to its default, saved.</summary>
+    Sub ResetSettings()
+        Dim settings = Global.DroneDocPro.My.MySettings.Default
+        For Each prop As Configuration.SettingsProperty In settings.Properties
+            settings(prop.Name) = Convert.ChangeType(prop.DefaultValue, prop.PropertyType)
+        Next
+        settings.Save()
+    End Sub
+
     Sub Check(condition As Boolean, what As String)
         If Not condition Then Throw New Exception("expected: " & what)
     End Sub
@@ -44,3 +53,24 @@ Module Runner
         Return True
     End Function
 End Module
+
+''' <summary>
+''' Answers every message box (a modal form) that opens while it lives, and records its title.
+''' </summary>
+Public Class MessageBoxes
+    Implements IDisposable
+    Public ReadOnly Titles As New List(Of String)
+    Public Answer As DialogResult = DialogResult.Yes
+    Private WithEvents Ticker As New Timer With {.Interval = 50, .Enabled = True}
+
+    Private Sub Ticker_Tick(sender As Object, e As EventArgs) Handles Ticker.Tick
+        For Each box In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList
+            Titles.Add(box.Text)
+            box.DialogResult = Answer
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ticker.Dispose()
+    End Sub
+End Class

@@ -7,7 +7,7 @@ Public Class StartTests
     Public Shared Function StartMainForm() As DroneDoc
         Dim main As DroneDoc = DroneDocPro.My.MyProject.Forms.DroneDoc
         main.Show()
-        Check(WaitFor(Function() main.START_BTN.Enabled), "the command prompt test enables START")
+        Check(WaitFor(Function() main.CMDTEST_GetInfos.Items.Contains("TESTCMD")) And main.START_BTN.Enabled, "the command prompt test enables START")
         Return main
     End Function
 

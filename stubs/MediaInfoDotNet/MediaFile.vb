@@ -1,5 +1,5 @@
 ' Stand-in for MediaInfoDotNet: MediaFile(path) with its Video and Audio streams (Duration in
-' ms, Channels), read through Debian's libmediainfo (libmediainfo.so.0).
+' ms, Channels), read through Debian's libmediainfo (libmediainfo.so.0); backslashes in paths taken as '/'.
 Imports System.Runtime.InteropServices
 
 Public Class MediaStream
@@ -26,7 +26,7 @@ Public Class MediaFile
     Public Sub New(path As String)
         Dim handle As IntPtr = MediaInfoA_New()
         Try
-            If MediaInfoA_Open(handle, path) = IntPtr.Zero Then Exit Sub
+            If MediaInfoA_Open(handle, path.Replace("\", "/")) = IntPtr.Zero Then Exit Sub
             ReadStreams(handle, 1, Video)
             ReadStreams(handle, 2, Audio)
         Finally

@@ -6,6 +6,7 @@ Module Program
     Function Main(args As String()) As Integer
         Select Case Path.GetFileNameWithoutExtension(Environment.GetCommandLineArgs()(0)).ToLowerInvariant
             Case "cmd" : Return Cmd.Run()
+            Case "ltcdump" : Return Ltcdump.Run(args)
             Case "explorer", "dronedocproupdater" : Return ReportCall(args)
             Case Else
                 Console.Error.WriteLine("unknown stand-in name")
