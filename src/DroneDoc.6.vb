@@ -130,8 +130,8 @@ Partial Public Class DroneDoc
             End If
             Dim myDate As Date
             myDate = Now
-            ' An output file of less than 16 bytes counts as a failed render.
-            If FileSystem.GetFileInfo(Currentitem.SubItems(13).Text).Length < 16 Then
+            ' A missing output file, or one of less than 16 bytes, counts as a failed render.
+            If Not FileSystem.FileExists(Currentitem.SubItems(13).Text) OrElse FileSystem.GetFileInfo(Currentitem.SubItems(13).Text).Length < 16 Then
                 'render failed
                 Currentitem.SubItems(12).Text = "FAILED"
                 Currentitem.BackColor = Color.Maroon

@@ -76,6 +76,15 @@ Public Class ImportTests
         End Using
         Check(main.FileList.Items.Count = 2 And main.FileList.Items(1).SubItems(12).Text = "I/O ERROR", "one READY row and one I/O ERROR row")
         Check(main.RQ_Total_Count.Text = "2" And main.RQ_Error_Count.Text = "1", "counters")
+        main.FileList.Items(1).Selected = True
+        Using boxes As New MessageBoxes
+            boxes.Answer = DialogResult.No
+            GetType(DroneDoc).GetMethod("Form1_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, {main, New KeyEventArgs(Keys.Delete)})
+            Check(main.FileList.Items.Count = 2, "No keeps the clips")
+            boxes.Answer = DialogResult.Yes
+            main.Button2.PerformClick()
+            Check(boxes.Titles.Distinct.SequenceEqual({"Remove selection from queue?"}) And main.FileList.Items.Count = 1, "Delete asks, Yes removes the selected clip")
+        End Using
     End Sub
 
 End Class

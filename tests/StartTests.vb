@@ -35,6 +35,18 @@ Public Class StartTests
         Check(Settings.Default.ColorDepthSetting = "Force selected Codec Preset", "colour depth saved")
     End Sub
 
+    Public Sub PanelSwitchAndAbout()
+        Dim main As DroneDoc = StartTests.StartMainForm()
+        main.Button5.PerformClick()
+        Check(main.Settings_Global_PNL.Visible And Not main.Converter.Visible, "Button5 shows the global settings")
+        main.Label29.GetType.GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main.Label29, {EventArgs.Empty})
+        Check(main.Converter.Visible And Not main.Settings_Global_PNL.Visible, "Label29 switches back")
+        Using boxes As New MessageBoxes
+            main.Button4.PerformClick()
+            Check(boxes.Titles.Count = 1, "About shows one message")
+        End Using
+    End Sub
+
     Public Sub AesRoundTripAndWhatCannotBeDecrypted()
         Dim secret As String = AESCrypter.AES_Encrypt("01.02.2026 10:00", "key one")
         Check(secret = AESCrypter.AES_Encrypt("01.02.2026 10:00", "key one"), "the same text and key give the same Base64")

@@ -7,6 +7,7 @@ Module Program
         Select Case Path.GetFileNameWithoutExtension(Environment.GetCommandLineArgs()(0)).ToLowerInvariant
             Case "cmd" : Return Cmd.Run()
             Case "ltcdump" : Return Ltcdump.Run(args)
+            Case "bmxtranswrap" : Return Bmxtranswrap.Run(args)
             Case "explorer", "dronedocproupdater" : Return ReportCall(args)
             Case Else
                 Console.Error.WriteLine("unknown stand-in name")
