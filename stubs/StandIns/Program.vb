@@ -1,10 +1,11 @@
 ' The stand-ins for the outside programs: one program, copied under each name that DroneDoc Pro
-' starts, which picks its part by the name it was started under.
+' starts, which picks its part by the name it was started under (StandIns.exe server: the servers).
 Imports System.IO
 
 Module Program
     Function Main(args As String()) As Integer
         Select Case Path.GetFileNameWithoutExtension(Environment.GetCommandLineArgs()(0)).ToLowerInvariant
+            Case "standins" : Return Server.Run(args.Skip(1).ToArray)
             Case "cmd" : Return Cmd.Run()
             Case "ltcdump" : Return Ltcdump.Run(args)
             Case "bmxtranswrap" : Return Bmxtranswrap.Run(args)
