@@ -29,13 +29,11 @@ Module Runner
         Return If(failed = 0, 0, 1)
     End Function
 
-    ''' <summary>Every setting back to its default, saved.</summary>
+    ''' <summary>The settings of a new user: no saved file, every setting at its default.</summary>
     Sub ResetSettings()
-        Dim settings = Global.DroneDocPro.My.MySettings.Default
-        For Each prop As Configuration.SettingsProperty In settings.Properties
-            settings(prop.Name) = Convert.ChangeType(prop.DefaultValue, prop.PropertyType)
-        Next
-        settings.Save()
+        Dim folder As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "DroneDocPro.Tests")
+        If IO.Directory.Exists(folder) Then IO.Directory.Delete(folder, True)
+        Global.DroneDocPro.My.MySettings.Default.Reload()
     End Sub
 
     Sub Check(condition As Boolean, what As String)

@@ -33,6 +33,8 @@ Public Class StartTests
         Settings.Default.Reload()
         Check(Settings.Default.FramerateSetting = "30i", "rate saved")
         Check(Settings.Default.ColorDepthSetting = "Force selected Codec Preset", "colour depth saved")
+        Dim saved As String = IO.File.ReadAllText(IO.Directory.GetFiles(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "DroneDocPro.Tests"), "user.config", IO.SearchOption.AllDirectories).OrderBy(Function(f) IO.File.GetLastWriteTime(f)).Last)
+        Check(saved.Contains("<value>MOV DNxHD 120 - 8-bit</value>") And saved.Contains("<value>STD. (fast)</value>"), "the settings not changed keep their values in the file")
     End Sub
 
     Public Sub PanelSwitchAndAbout()
