@@ -3,37 +3,6 @@ Imports Settings = DroneDocPro.My.MySettings
 
 Public Class ServerTests
 
-    ''' <summary>
-    ''' Starts the server stand-ins (stubs/servers.sh) with the given vendor answers; Dispose stops
-    ''' them and takes the host names back, so that the other tests run offline.
-    ''' </summary>
-    Private Class Servers
-        Implements IDisposable
-        Public ReadOnly Data As String = Path.Combine(Folder, "server-" & Guid.NewGuid.ToString("N"))
-        Private ReadOnly Script As String = Path.GetFullPath(Path.Combine(Application.StartupPath, "..", "..", "..", "..", "stubs", "servers.sh"))
-
-        Public Sub New(Optional offer As String = Nothing, Optional updater As String = Nothing)
-            Directory.CreateDirectory(Data)
-            If offer IsNot Nothing Then File.WriteAllText(Path.Combine(Data, "offer"), offer)
-            If updater IsNot Nothing Then File.WriteAllText(Path.Combine(Data, "updater"), updater)
-            Bash(Data)
-        End Sub
-
-        Private Sub Bash(argument As String)
-            Using script As Process = Process.Start(New ProcessStartInfo("bash", """" & Me.Script & """ " & argument) With {.UseShellExecute = False})
-                script.WaitForExit()
-            End Using
-        End Sub
-
-        Public Function Stored(name As String) As String
-            Return If(File.Exists(Path.Combine(Data, name)), File.ReadAllText(Path.Combine(Data, name)), "")
-        End Function
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Bash("stop")
-        End Sub
-    End Class
-
     Public Sub CompareTwoVersionsRules()
         Using main As New DroneDoc
             Check(main.CompareTwoVersions("1.2.3.4", "2.0.0.0") = 1, "a newer major")
@@ -92,4 +61,36 @@ Public Class ServerTests
         End Using
     End Sub
 
+End Class
+
+''' <summary>
+''' Starts the server stand-ins (stubs/servers.sh) with the given vendor answers; Dispose stops
+''' them and takes the host names back, so that the other tests run offline.
+''' </summary>
+Public Class Servers
+    Implements IDisposable
+    Public ReadOnly Data As String = Path.Combine(Folder, "server-" & Guid.NewGuid.ToString("N"))
+    Private ReadOnly Script As String = Path.GetFullPath(Path.Combine(Application.StartupPath, "..", "..", "..", "..", "stubs", "servers.sh"))
+
+    Public Sub New(Optional offer As String = Nothing, Optional updater As String = Nothing, Optional accounts As String = Nothing)
+        Directory.CreateDirectory(Data)
+        If accounts IsNot Nothing Then File.WriteAllText(Path.Combine(Data, "accounts"), accounts)
+        If offer IsNot Nothing Then File.WriteAllText(Path.Combine(Data, "offer"), offer)
+        If updater IsNot Nothing Then File.WriteAllText(Path.Combine(Data, "updater"), updater)
+        Bash(Data)
+    End Sub
+
+    Private Sub Bash(argument As String)
+        Using script As Process = Process.Start(New ProcessStartInfo("bash", """" & Me.Script & """ " & argument) With {.UseShellExecute = False})
+            script.WaitForExit()
+        End Using
+    End Sub
+
+    Public Function Stored(name As String) As String
+        Return If(File.Exists(Path.Combine(Data, name)), File.ReadAllText(Path.Combine(Data, name)), "")
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Bash("stop")
+    End Sub
 End Class

@@ -3,7 +3,8 @@
 ' machine). The vendor part answers from what it is told and what it is sent, all kept in its data
 ' folder (--data): the DroneDoc version it offers (file "offer"), the path of the updater file it
 ' serves (file "updater"; offered with its FileVersion), the clip total it keeps ("clip-total") and
-' the demo uses it records ("demo-uses"). The licence part always refuses.
+' the demo uses it records ("demo-uses"). The licence part always refuses, knowing only the account
+' names in "accounts".
 Imports System.IO
 Imports System.Net
 Imports System.Net.Security
@@ -61,6 +62,13 @@ Module Server
         End Try
     End Sub
 
+    ' The licence part knows the accounts listed in the file "accounts" (a mail address a line), none
+    ' with a password that fits.
+    Private Function Accounts() As String()
+        Dim list As String = Path.Combine(Options("--data"), "accounts")
+        Return If(File.Exists(list), File.ReadAllLines(list), {})
+    End Function
+
     Private Function Answer(address As String, query As Dictionary(Of String, String)) As Byte()
         Dim data As String = Options("--data")
         Dim reply As String
@@ -79,12 +87,14 @@ Module Server
             Case "UpdateDemoVersion.php"
                 File.AppendAllText(Path.Combine(data, "demo-uses"), query("GUID") & ";" & query("DatumNutzung") & ";" & query("Machine") & vbLf)
                 reply = "1"
-            Case "CheckFA.php"
-                reply = "0;" ' no account to verify for this mail
             Case "LoginCheck.php"
-                reply = "" ' no such account
+                reply = If(Accounts().Contains(query("UserMail")), "5", "") ' wrong password, or no such account
+            Case "CheckFA.php"
+                reply = If(Accounts().Contains(query("Username")), "2;", "0;") ' already verified, or no such account
+            Case "GetAllPCs.php", "GetAllSerials.php", "RefreshLicenseSTEP1ReadActivations.php"
+                reply = "" ' no machines, no serials, no activation
             Case Else
-                reply = "0" ' no activation, no account, no serial for this account
+                reply = "0" ' no licence, no serial for this account, nothing changed
         End Select
         Return Text.Encoding.UTF8.GetBytes(reply)
     End Function
