@@ -31,7 +31,8 @@ Namespace DDocCrypt
         End Function
 
         ''' <summary>
-        ''' What cannot be decrypted (empty text, no Base64, a wrong key) gives an empty string.
+        ''' What cannot be decrypted (empty text, no Base64, a wrong key) gives the text of a new Guid,
+        ''' a value that differs at every call, so that no typed text can match it.
         ''' </summary>
         Public Shared Function AES_Decrypt(input As String, key As String) As String
             Try
@@ -40,7 +41,7 @@ Namespace DDocCrypt
                     Return Encoding.UTF8.GetString(decryptor.TransformFinalBlock(cipher, 0, cipher.Length))
                 End Using
             Catch ex As Exception
-                Return ""
+                Return Guid.NewGuid.ToString
             End Try
         End Function
 

@@ -31,7 +31,7 @@ Selreturn:  Select Case ReadLIC_INF
                     Dim Addup As String = DataString(0) & vbCrLf & DataString(1) & vbCrLf & DataString(2) & vbCrLf & DataString(3) & vbCrLf & DataString(4)
                     WriteTextfile(Application.StartupPath, "lic.data", Addup)
                     ActivationInformation("ACTIVATED", AESCrypter.AES_Decrypt(DataString(4), instr), AESCrypter.AES_Decrypt(DataString(0), instr))
-                    DroneDoc.SetLicInfos("FULL", CDate(AESCrypter.AES_Decrypt(DataString(4), instr)))
+                    DroneDoc.SetLicInfos("FULL", Date.ParseExact(AESCrypter.AES_Decrypt(DataString(4), instr), "dd.MM.yyyy HH:mm", Nothing))
                     Dim check As String = AESCrypter.AES_Decrypt(DataString(4), instr)
                     DroneDoc.NextCheckTime = New Date(check.Substring(6, 4), check.Substring(3, 2), check.Substring(0, 2), check.Substring(11, 2), check.Substring(14, 2), 0)
                     DroneDoc.Timer1.Enabled = True
@@ -91,7 +91,7 @@ Selreturn:  Select Case ReadLIC_INF
                                             End If
                                             SaveLICFile(tmp_mail, tmp_PW, NextEntryDate)
                                             ActivationInformation("ACTIVATED", NextEntryDate, tmp_mail)
-                                            DroneDoc.SetLicInfos("FULL", CDate(NextEntryDate))
+                                            DroneDoc.SetLicInfos("FULL", Date.ParseExact(NextEntryDate, "dd.MM.yyyy HH:mm", Nothing))
                                             Dim check As String = NextEntryDate
                                             DroneDoc.NextCheckTime = New Date(check.Substring(6, 4), check.Substring(3, 2), check.Substring(0, 2), check.Substring(11, 2), check.Substring(14, 2), 0)
                                             DroneDoc.Timer1.Enabled = True
@@ -182,7 +182,7 @@ Selreturn2:     Select Case RefreshLicenseSTEP1_ReadActivations(HardwareId)
                                 Case Else
                                     SaveLICFile(tmp_mail, tmp_PW, NextEntryDate)
                                     ActivationInformation("ACTIVATED", NextEntryDate, tmp_mail)
-                                    DroneDoc.SetLicInfos("FULL", CDate(NextEntryDate))
+                                    DroneDoc.SetLicInfos("FULL", Date.ParseExact(NextEntryDate, "dd.MM.yyyy HH:mm", Nothing))
                                     Dim check As String = NextEntryDate
                                     DroneDoc.NextCheckTime = New Date(check.Substring(6, 4), check.Substring(3, 2), check.Substring(0, 2), check.Substring(11, 2), check.Substring(14, 2), 0)
                                     DroneDoc.Timer1.Enabled = True

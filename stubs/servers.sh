@@ -2,7 +2,8 @@
 # Starts the stand-ins for the vendor's update/counter server and the licence server
 # (stubs/StandIns/Server.vb) on 127.0.0.1:443: maps their host names and the two ping targets to
 # this machine in /etc/hosts, and uses a throw-away certificate for them that Mono trusts.
-# The server stops when the process that ran this script ends, or with: stubs/servers.sh stop
+# The server stops, and the names are taken back, when the process that ran this script ends, or with:
+# stubs/servers.sh stop
 # Usage (as root): stubs/servers.sh [DATA_FOLDER]; the vendor's answers are in DATA_FOLDER (see Server.vb).
 set -e
 here=$(cd "$(dirname "$0")" && pwd)

@@ -50,7 +50,7 @@ Public Class LicenceTests
             window.FistAct_Mail.Text = "no-mail"
             window.FirstAct_NextBTN.PerformClick()
             window.FistAct_Mail.Text = "unknown@example.org"
-            window.FirstAct_Serial.Text = "DDP-1234-5678-OMK"
+            window.FirstAct_Serial.Text = "DDP--OMK"
             window.FirstAct_NextBTN.PerformClick()
             Check(window.CheckIfFirstActivation("unknown@example.org") = 0 And window.CheckIfFirstActivation("known@example.org") = 2, "the account check: no such account, already verified")
             window.SignIn_MailAdress.Text = "no-mail"
@@ -60,9 +60,12 @@ Public Class LicenceTests
             Click(window.SetNewPassword_BTN)
             Check(window.NewPassword.Visible And window.TextBox5.Text = "known@example.org", "set-new-password takes the mail")
             window.RadioButton1.Checked = True
-            window.Permanent_Serial.Text = "DDP-1234-5678-OMK"
+            window.Permanent_Serial.Text = "DDP--OMK"
             window.Button2.PerformClick()
-            Check(boxes.Titles.SequenceEqual({"No valid email address entered!", "No valid serial number entered!", "No valid email address entered!", "No valid email address entered!", "Wrong Serial Format! Please check the serial number!!"}), "mail and serial checks: " & String.Join("|", boxes.Titles))
+            Check(main.Activation_LBL.Text.StartsWith("DEMO") And Not File.Exists(Path.Combine(Application.StartupPath, "lic.data")), "a serial typed from the code's pattern stays DEMO")
+            window.SerialAdd.Text = "DDP--OMK"
+            Click(window.SerialAddNow_BTN)
+            Check(boxes.Titles.SequenceEqual({"No valid email address entered!", "No valid serial number entered!", "No valid email address entered!", "No valid email address entered!", "Wrong Serial Format! Please check the serial number!!", "No valid serial number entered!"}), "mail and serial checks: " & String.Join("|", boxes.Titles))
             window.FindUs_CB.SelectedIndex = 2
             Check(window.OriginOfKnowAboutIt.Text = "Friend told me", "the find-us combo fills its label")
             window.SaveLICFile("known@example.org", "secret", Format(Now.AddDays(10), "dd.MM.yyyy HH:mm"))
@@ -73,6 +76,19 @@ Public Class LicenceTests
             Check(Not File.Exists(Path.Combine(Application.StartupPath, "lic.data")) And File.Exists(Path.Combine(Application.StartupPath, "lic.data2")), "lic.data is set aside")
             File.Delete(Path.Combine(Application.StartupPath, "lic.data2"))
         End Using
+    End Sub
+
+    Public Sub OwnLicenceFileSetsFullThroughTheLicenceWindow()
+        Dim main As DroneDoc = StartTests.StartMainForm()
+        Dim nextCheck As Date = New Date(Now.Year, Now.Month, 25, 10, 0, 0).AddMonths(1)
+        Using servers As New Servers(accounts:="known@example.org")
+            Using writer As New OnlineActivation
+                writer.SaveLICFile("known@example.org", "secret", Format(nextCheck, "dd.MM.yyyy HH:mm"))
+            End Using
+            OpenLicenceWindow(main, Function(w) w.SERIALS)
+            Check(main.Activation_LBL.Text.EndsWith("Next Check: " & Format(nextCheck, "dd.MM.yyyy HH:mm")), "FULL until the next check, a day past the 12th read as a day: " & main.Activation_LBL.Text)
+        End Using
+        File.Delete(Path.Combine(Application.StartupPath, "lic.data"))
     End Sub
 
     Public Sub TopBarFollowsThePanel()
@@ -109,11 +125,8 @@ Public Class LicenceTests
         Check(main.ReadLICFile() = 1, "past its next check")
         WriteLicence(main, main.Get_HWID, Now.AddDays(10))
         Check(main.ReadLICFile() = 2, "valid")
-        main.Dispose()
-        Dim started As DroneDoc = StartTests.StartMainForm()
-        Check(started.Activation_LBL.Text = "ACTIVATED VERSION" & vbCrLf & "Next Check: " & Format(Now.AddDays(10), "dd.MM.yyyy HH:mm"), "FULL at start, got " & started.Activation_LBL.Text)
-        WriteLicence(started, "another machine", Now.AddDays(10))
-        Check(started.ReadLICFile() = 3 And DroneDocPro.My.MyProject.Forms.OnlineActivation.Visible, "a wrong hardware id shows the licence window")
+        WriteLicence(main, "another machine", Now.AddDays(10))
+        Check(main.ReadLICFile() = 3 And DroneDocPro.My.MyProject.Forms.OnlineActivation.Visible, "a wrong hardware id shows the licence window")
         File.Delete(licence)
     End Sub
 

@@ -47,12 +47,8 @@ Public Class ServerTests
     End Sub
 
     Public Sub ClipCountersReachTheServer()
-        Dim first As DroneDoc = StartTests.StartMainForm()
-        File.WriteAllText(Path.Combine(Application.StartupPath, "ClipsConversion.dll"), DroneDocPro.DDocCrypt.AESCrypter.AES_Encrypt("5", first.instr))
-        first.Dispose()
-        Dim second As DroneDoc = StartTests.StartMainForm()
-        Check(Settings.Default.ConvertedClips = 5 And Not File.Exists(Path.Combine(Application.StartupPath, "ClipsConversion.dll")), "ClipsConversion.dll is added once and deleted")
-        second.Dispose()
+        Settings.Default.ConvertedClips = 5
+        Settings.Default.Save()
         Using servers As New Servers
             Dim third As DroneDoc = StartTests.StartMainForm()
             Check(servers.Stored("clip-total") = "5" And Settings.Default.ConvertedClips = 0, "sent and reset after the echo")

@@ -54,8 +54,10 @@ Public Class StartTests
         Check(secret = AESCrypter.AES_Encrypt("01.02.2026 10:00", "key one"), "the same text and key give the same Base64")
         Check(AESCrypter.AES_Decrypt(secret, "key one") = "01.02.2026 10:00", "round trip")
         Check(AESCrypter.AES_Decrypt(secret, "key two") <> "01.02.2026 10:00", "another key does not decrypt it")
-        Check(AESCrypter.AES_Decrypt("", "key one") = "", "an empty text gives an empty string")
-        Check(AESCrypter.AES_Decrypt("not base64!", "key one") = "", "no Base64 gives an empty string")
+        For Each hidden In {"", "not base64!", "NkY1DDPdMlfyypbVFSndjA=="}
+            Dim first As String = AESCrypter.AES_Decrypt(hidden, "key one")
+            Check(first <> "" And first <> AESCrypter.AES_Decrypt(hidden, "key one"), "what cannot be decrypted gives no fixed value: " & hidden)
+        Next
     End Sub
 
 End Class

@@ -21,10 +21,12 @@ Module Server
         Dim certificate As New X509Certificate2(Options("--pfx"), "")
         If Options.ContainsKey("--parent") Then
             ' Mono cannot wait for a process it did not start, so the parent's /proc entry is watched.
+            ' When it is gone, the host names that servers.sh mapped are taken back before the end.
             Dim watcher As New Threading.Thread(Sub()
                                                     Do While Directory.Exists("/proc/" & Options("--parent"))
                                                         Threading.Thread.Sleep(500)
                                                     Loop
+                                                    File.WriteAllLines("/etc/hosts", File.ReadAllLines("/etc/hosts").Where(Function(line) Not line.EndsWith("# dronedoc stand-ins")))
                                                     Environment.Exit(0)
                                                 End Sub) With {.IsBackground = True}
             watcher.Start()
@@ -91,8 +93,8 @@ Module Server
                 reply = If(Accounts().Contains(query("UserMail")), "5", "") ' wrong password, or no such account
             Case "CheckFA.php"
                 reply = If(Accounts().Contains(query("Username")), "2;", "0;") ' already verified, or no such account
-            Case "GetAllPCs.php", "GetAllSerials.php", "RefreshLicenseSTEP1ReadActivations.php"
-                reply = "" ' no machines, no serials, no activation
+            Case "GetAllPCs.php", "GetAllSerials.php", "RefreshLicenseSTEP1ReadActivations.php", "RefreshLicenseSTEP3_ReadTheUser.php"
+                reply = "" ' no machines, no serials, no activation, no such user
             Case Else
                 reply = "0" ' no licence, no serial for this account, nothing changed
         End Select
