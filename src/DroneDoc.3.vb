@@ -274,7 +274,7 @@ Partial Public Class DroneDoc
     ''' CMDTest_CurrentLine can report the right result.
     ''' </summary>
     Private Sub TestCMDProcess(ByVal BM As Boolean)
-        Dim proc As New Process ' not disposed: under Mono that ends the output events
+        Dim proc As New Process ' not disposed: that would end the output events
             AddHandler proc.ErrorDataReceived, AddressOf Process_CMDTest_OutputData
             AddHandler proc.OutputDataReceived, AddressOf Process_CMDTest_OutputData
             With proc.StartInfo
@@ -418,19 +418,23 @@ Partial Public Class DroneDoc
         Dim Response As WebResponse
         Dim ResponseStream As Stream
         Dim ResponseSR As StreamReader
-        Dim Request As WebRequest = WebRequest.Create(Url)
-        Response = Request.GetResponse()
-        ResponseStream = Response.GetResponseStream()
-        ResponseSR = New StreamReader(ResponseStream)
-        ResponseString = ResponseSR.ReadToEnd()
-        ResponseSR.Close()
-        Response.Close()
-        ' Only an exact echo of PlusAmount counts as success; every other reply gives -1.
-        If CInt(ResponseString) = PlusAmount Then
-            Return PlusAmount
-        ElseIf CInt(ResponseString) = 0 Then
-            Return -1
-        End If
+        Try
+            Dim Request As WebRequest = WebRequest.Create(Url)
+            Response = Request.GetResponse()
+            ResponseStream = Response.GetResponseStream()
+            ResponseSR = New StreamReader(ResponseStream)
+            ResponseString = ResponseSR.ReadToEnd()
+            ResponseSR.Close()
+            Response.Close()
+            ' Only an exact echo of PlusAmount counts as success; every other reply, and a failed
+            ' request, gives -1.
+            If CInt(ResponseString) = PlusAmount Then
+                Return PlusAmount
+            ElseIf CInt(ResponseString) = 0 Then
+                Return -1
+            End If
+        Catch ex As Exception
+        End Try
         Return -1
     End Function
     Public Function PingTest() As Boolean

@@ -16,7 +16,7 @@ Partial Public Class DroneDoc
         Dim INFPS_INT As Integer = LVI.SubItems(6).Text,
             OUTFPS_INT As Integer
         If LVI.SubItems(12).Text = "READY" Or LVI.SubItems(12).Text = "CANCELLED" Then
-            LVI.SubItems(11).Text = "Kill Details"
+            LVI.SubItems(11).Text = Nothing
             If Not CInt(LVI.SubItems(5).Text) = 1080 Then
                 If Not LVI.SubItems(11).Text = Nothing Then
                     LVI.SubItems(11).Text += ", "
@@ -62,7 +62,7 @@ Partial Public Class DroneDoc
                     End If
                 End If
             ElseIf OUT_FPS.SelectedItem.ToString = "29.97i" Then
-                OUTFPS_INT = 29976
+                OUTFPS_INT = 29970
                 If INFPS_INT = OUTFPS_INT Then
                     LVI.SubItems(11).Text = Replace(LVI.SubItems(11).Text, ", Velocity", "")
                 End If

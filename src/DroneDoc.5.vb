@@ -28,7 +28,7 @@ Partial Public Class DroneDoc
             End If
         End If
 
-        Dim ffProcess As New Process() ' not disposed: under Mono that ends the output events
+        Dim ffProcess As New Process() ' not disposed: that would end the output events
 
             AddHandler ffProcess.ErrorDataReceived, AddressOf Process_OutputDataReceived_R
             AddHandler ffProcess.OutputDataReceived, AddressOf Process_OutputDataReceived_R
@@ -153,7 +153,7 @@ Partial Public Class DroneDoc
                 For audio As Integer = 0 To AUDIOCHANNELS - 1
                     If CodecCB.SelectedIndex = 2 Or CodecCB.SelectedIndex = 3 Then
                         If AUDIOCHANNELS = 1 Then
-                            FFMPEG_AUDIO = FFMPEG_AUDIO & "-map 0:a:" & audio & " -c:a pcm_s24le -b:a 48000" & " -af apad"
+                            FFMPEG_AUDIO = FFMPEG_AUDIO & "-map 0:a:" & audio & " -c:a pcm_s24le -ar 48000" & " -af apad"
                             Exit For
                         ElseIf AUDIOCHANNELS = 2 Then
                             FFMPEG_AUDIO = FFMPEG_AUDIO & "-c:a pcm_s24le -filter_complex " & Chr(34) & "[0:a:0][0:a:1]amerge=inputs=2,apad[aout]" & Chr(34) & " -map " & Chr(34) & "[aout]" & Chr(34)
@@ -342,7 +342,7 @@ DNXHD_185x:
                         ' Do nothing.
                     End Try
                 End If
-                FFMPEG_CMD = FFMPEG_CMD & "-c:v prores_ks -profile:v 3 -pix_fmt yuv444p12le "
+                FFMPEG_CMD = FFMPEG_CMD & "-c:v prores_ks -profile:v 3 -pix_fmt yuv422p10le "
                 If PersnalFileSuffixCB.Checked = True And FilenameSuffix.Text <> "" Then
                     FFNAME = FFNAME & FilenameSuffix.Text & ".mov"
                 Else
@@ -545,7 +545,7 @@ DNXHD_185xOPATOM:
             Dim INPUT_VIDEOHEIGHT As Integer = CInt(Videofile.SubItems(5).Text)
 
             If OUT_FPS.SelectedIndex < 3 Then
-                If INPUT_VIDEOHEIGHT < 1080 And INPUT_VIDEOHEIGHT > 1600 Then
+                If INPUT_VIDEOHEIGHT < 1080 Or INPUT_VIDEOHEIGHT > 1600 Then
                     Dim SCALEFILTER As Single = ((1080 / INPUT_VIDEOHEIGHT) - 1) / 4
                     If INPUT_VIDEOHEIGHT < 1080 Then SCALEFILTER = ((1080 / INPUT_VIDEOHEIGHT) - 2) / 3
                     If Videofile.SubItems(8).Text.StartsWith("i") Then
@@ -644,49 +644,49 @@ HARD_DROP:
                 Dim OUTPUT_TC() As String
                 NEW_OUTPUT = (MMFunctions.MillisecondsFromTC(Videofile.SubItems(7).Text, CInt(Videofile.SubItems(6).Text)).TotalMilliseconds / (FPSFACTOR) * CInt(Videofile.SubItems(6).Text))
                 OUTPUT_TC = Split(MMFunctions.TimecodeFromMilliseconds(NEW_OUTPUT, CInt(Videofile.SubItems(6).Text)), ":")
-                CUT_TIME = " -t " & OUTPUT_TC(0) & ":" & OUTPUT_TC(1) & ":" & OUTPUT_TC(2) & "." & Format(MMFunctions.MillisecondsFromTC("00:00:00:" & OUTPUT_TC(3), CInt(Videofile.SubItems(6).Text)).TotalMilliseconds, "0")
+                CUT_TIME = " -t " & OUTPUT_TC(0) & ":" & OUTPUT_TC(1) & ":" & OUTPUT_TC(2) & "." & Format(MMFunctions.MillisecondsFromTC("00:00:00:" & OUTPUT_TC(3), CInt(Videofile.SubItems(6).Text)).TotalMilliseconds, "000")
             ElseIf CInt(Videofile.SubItems(6).Text) <= "24000" And OUT_FPS.SelectedIndex = 0 Then
                 Dim NEW_OUTPUT As Long
                 Dim OUTPUT_TC() As String
                 NEW_OUTPUT = (MMFunctions.MillisecondsFromTC(Videofile.SubItems(7).Text, CInt(Videofile.SubItems(6).Text)).TotalMilliseconds / 25000 * CInt(Videofile.SubItems(6).Text))
                 OUTPUT_TC = Split(MMFunctions.TimecodeFromMilliseconds(NEW_OUTPUT, CInt(Videofile.SubItems(6).Text)), ":")
-                CUT_TIME = " -t " & OUTPUT_TC(0) & ":" & OUTPUT_TC(1) & ":" & OUTPUT_TC(2) & "." & Format(MMFunctions.MillisecondsFromTC("00:00:00:" & OUTPUT_TC(3), CInt(Videofile.SubItems(6).Text)).TotalMilliseconds, "0")
+                CUT_TIME = " -t " & OUTPUT_TC(0) & ":" & OUTPUT_TC(1) & ":" & OUTPUT_TC(2) & "." & Format(MMFunctions.MillisecondsFromTC("00:00:00:" & OUTPUT_TC(3), CInt(Videofile.SubItems(6).Text)).TotalMilliseconds, "000")
             ElseIf CInt(Videofile.SubItems(6).Text) <= "24000" And OUT_FPS.SelectedIndex = 6 Then
                 Dim NEW_OUTPUT As Long
                 Dim OUTPUT_TC() As String
                 NEW_OUTPUT = (MMFunctions.MillisecondsFromTC(Videofile.SubItems(7).Text, CInt(Videofile.SubItems(6).Text)).TotalMilliseconds / 25000 * CInt(Videofile.SubItems(6).Text))
                 OUTPUT_TC = Split(MMFunctions.TimecodeFromMilliseconds(NEW_OUTPUT, CInt(Videofile.SubItems(6).Text)), ":")
-                CUT_TIME = " -t " & OUTPUT_TC(0) & ":" & OUTPUT_TC(1) & ":" & OUTPUT_TC(2) & "." & Format(MMFunctions.MillisecondsFromTC("00:00:00:" & OUTPUT_TC(3), CInt(Videofile.SubItems(6).Text)).TotalMilliseconds, "0")
+                CUT_TIME = " -t " & OUTPUT_TC(0) & ":" & OUTPUT_TC(1) & ":" & OUTPUT_TC(2) & "." & Format(MMFunctions.MillisecondsFromTC("00:00:00:" & OUTPUT_TC(3), CInt(Videofile.SubItems(6).Text)).TotalMilliseconds, "000")
             ElseIf CInt(Videofile.SubItems(6).Text) = "25000" And OUT_FPS.SelectedIndex = 4 Then
                 Dim NEW_OUTPUT As Long
                 Dim OUTPUT_TC() As String
                 NEW_OUTPUT = (MMFunctions.MillisecondsFromTC(Videofile.SubItems(7).Text, CInt(Videofile.SubItems(6).Text)).TotalMilliseconds / 23976 * CInt(Videofile.SubItems(6).Text))
                 OUTPUT_TC = Split(MMFunctions.TimecodeFromMilliseconds(NEW_OUTPUT, CInt(Videofile.SubItems(6).Text)), ":")
-                CUT_TIME = " -t " & OUTPUT_TC(0) & ":" & OUTPUT_TC(1) & ":" & OUTPUT_TC(2) & "." & Format(MMFunctions.MillisecondsFromTC("00:00:00:" & OUTPUT_TC(3), CInt(Videofile.SubItems(6).Text)).TotalMilliseconds, "0")
+                CUT_TIME = " -t " & OUTPUT_TC(0) & ":" & OUTPUT_TC(1) & ":" & OUTPUT_TC(2) & "." & Format(MMFunctions.MillisecondsFromTC("00:00:00:" & OUTPUT_TC(3), CInt(Videofile.SubItems(6).Text)).TotalMilliseconds, "000")
             ElseIf CInt(Videofile.SubItems(6).Text) = "25000" And OUT_FPS.SelectedIndex = 5 Then
                 Dim NEW_OUTPUT As Long
                 Dim OUTPUT_TC() As String
                 NEW_OUTPUT = (MMFunctions.MillisecondsFromTC(Videofile.SubItems(7).Text, CInt(Videofile.SubItems(6).Text)).TotalMilliseconds / 24000 * CInt(Videofile.SubItems(6).Text))
                 OUTPUT_TC = Split(MMFunctions.TimecodeFromMilliseconds(NEW_OUTPUT, CInt(Videofile.SubItems(6).Text)), ":")
-                CUT_TIME = " -t " & OUTPUT_TC(0) & ":" & OUTPUT_TC(1) & ":" & OUTPUT_TC(2) & "." & Format(MMFunctions.MillisecondsFromTC("00:00:00:" & OUTPUT_TC(3), CInt(Videofile.SubItems(6).Text)).TotalMilliseconds, "0")
+                CUT_TIME = " -t " & OUTPUT_TC(0) & ":" & OUTPUT_TC(1) & ":" & OUTPUT_TC(2) & "." & Format(MMFunctions.MillisecondsFromTC("00:00:00:" & OUTPUT_TC(3), CInt(Videofile.SubItems(6).Text)).TotalMilliseconds, "000")
             ElseIf CInt(Videofile.SubItems(6).Text) > "30000" And OUT_FPS.SelectedIndex > 3 And OUT_FPS.SelectedIndex < 9 Then '60 fps output
                 Dim NEW_OUTPUT As Long
                 Dim OUTPUT_TC() As String
                 NEW_OUTPUT = (MMFunctions.MillisecondsFromTC(Videofile.SubItems(7).Text, CInt(Videofile.SubItems(6).Text)).TotalMilliseconds / (OutFPS_DBL * 1000) * CInt(Videofile.SubItems(6).Text))
                 OUTPUT_TC = Split(MMFunctions.TimecodeFromMilliseconds(NEW_OUTPUT, CInt(Videofile.SubItems(6).Text)), ":")
-                CUT_TIME = " -t " & OUTPUT_TC(0) & ":" & OUTPUT_TC(1) & ":" & OUTPUT_TC(2) & "." & Format(MMFunctions.MillisecondsFromTC("00:00:00:" & OUTPUT_TC(3), CInt(Videofile.SubItems(6).Text)).TotalMilliseconds, "0")
+                CUT_TIME = " -t " & OUTPUT_TC(0) & ":" & OUTPUT_TC(1) & ":" & OUTPUT_TC(2) & "." & Format(MMFunctions.MillisecondsFromTC("00:00:00:" & OUTPUT_TC(3), CInt(Videofile.SubItems(6).Text)).TotalMilliseconds, "000")
             ElseIf CInt(Videofile.SubItems(6).Text) > "60000" And OUT_FPS.SelectedIndex < 3 Then 'HFR => 25/30p
                 Dim NEW_OUTPUT As Long
                 Dim OUTPUT_TC() As String
                 NEW_OUTPUT = (MMFunctions.MillisecondsFromTC(Videofile.SubItems(7).Text, CInt(Videofile.SubItems(6).Text)).TotalMilliseconds / (OutFPS_DBL * 1000) * CInt(Videofile.SubItems(6).Text))
                 OUTPUT_TC = Split(MMFunctions.TimecodeFromMilliseconds(NEW_OUTPUT, CInt(Videofile.SubItems(6).Text)), ":")
-                CUT_TIME = " -t " & OUTPUT_TC(0) & ":" & OUTPUT_TC(1) & ":" & OUTPUT_TC(2) & "." & Format(MMFunctions.MillisecondsFromTC("00:00:00:" & OUTPUT_TC(3), CInt(Videofile.SubItems(6).Text)).TotalMilliseconds, "0")
+                CUT_TIME = " -t " & OUTPUT_TC(0) & ":" & OUTPUT_TC(1) & ":" & OUTPUT_TC(2) & "." & Format(MMFunctions.MillisecondsFromTC("00:00:00:" & OUTPUT_TC(3), CInt(Videofile.SubItems(6).Text)).TotalMilliseconds, "000")
             ElseIf INUTFPS_SET.SelectedIndex = 1 Then
                 Dim NEW_OUTPUT As Long
                 Dim OUTPUT_TC() As String
                 NEW_OUTPUT = (MMFunctions.MillisecondsFromTC(Videofile.SubItems(7).Text, CInt(Videofile.SubItems(6).Text)).TotalMilliseconds / (CDbl(OutFPS) * 1000) * CInt(Videofile.SubItems(6).Text))
                 OUTPUT_TC = Split(MMFunctions.TimecodeFromMilliseconds(NEW_OUTPUT, CInt(Videofile.SubItems(6).Text)), ":")
-                CUT_TIME = " -t " & OUTPUT_TC(0) & ":" & OUTPUT_TC(1) & ":" & OUTPUT_TC(2) & "." & Format(MMFunctions.MillisecondsFromTC("00:00:00:" & OUTPUT_TC(3), CInt(Videofile.SubItems(6).Text)).TotalMilliseconds, "0")
+                CUT_TIME = " -t " & OUTPUT_TC(0) & ":" & OUTPUT_TC(1) & ":" & OUTPUT_TC(2) & "." & Format(MMFunctions.MillisecondsFromTC("00:00:00:" & OUTPUT_TC(3), CInt(Videofile.SubItems(6).Text)).TotalMilliseconds, "000")
             End If
             Dim COREs As Integer = Environment.ProcessorCount ' reports all cores in processor as seperated => i5 = 4 Cores; i7 = 8 cores
             If COREs > 4 Then

@@ -53,7 +53,7 @@ Partial Public Class DroneDoc
                     If message <> Nothing Then
                         .Invoke(
                         New LogDelegate_R(AddressOf AppendLogLine_R),
-                        message, addDateTime
+                        message, False
                     )
                     End If
                 Else
@@ -61,10 +61,12 @@ Partial Public Class DroneDoc
                         .Items.Add(message.ToString)
                         ' Setting SelectedIndex raises SelectedIndexChanged, which passes the
                         ' newest line to CheckV2I_CurrentLine_R. With ScrollDuringRender checked
-                        ' this step is skipped.
+                        ' the list is not scrolled and the line is passed on directly.
                         If ScrollDuringRender.Checked = False Then
                             .SelectedIndex = Video2PNG_R.Items.Count - 1
                             .TopIndex = Video2PNG_R.Items.Count - 1
+                        Else
+                            CheckV2I_CurrentLine_R(message)
                         End If
                     End If
                 End If
@@ -169,9 +171,10 @@ Partial Public Class DroneDoc
             ' here.
             If Not CodecCB.SelectedIndex < 9 Then
                 If DeleteOPATOM.Checked = True Then
-                    ' Retries every 5 seconds until the file is deleted or no longer exists; any
-                    ' other failure loops again. This runs on the UI thread, so the form does not
-                    ' respond during each wait.
+                    ' Retries every 5 seconds until the file is deleted or no longer exists, at most
+                    ' three times; a file that stays locked is left. This runs on the UI thread,
+                    ' so the form does not respond during each wait.
+                    Dim DeleteTries As Integer = 0
                     Do
                         System.Threading.Thread.Sleep(5000)
                         Try
@@ -184,9 +187,9 @@ Partial Public Class DroneDoc
                             End If
                             Exit Do
                         Catch ex As Exception
-
+                            DeleteTries += 1
                         End Try
-                    Loop
+                    Loop While DeleteTries < 3
                 End If
             End If
             RefreshTheCounters()

@@ -90,7 +90,7 @@ Partial Public Class DroneDoc
                     Select Case MsgBox("A Update for FFMPEG is available." & vbCrLf & "Do you want to download it now? Downoad takes up to 3 Minutes.", Microsoft.VisualBasic.MsgBoxStyle.YesNo, "Update for FFMPEG available!")
                         Case MsgBoxResult.Yes
                             Try
-                                FileIO.FileSystem.DeleteFile(Application.StartupPath & "\ffmpeg.exe")
+                                If FileIO.FileSystem.FileExists(Application.StartupPath & "\ffmpeg.exe") Then FileIO.FileSystem.DeleteFile(Application.StartupPath & "\ffmpeg.exe")
                             Catch ex As Exception
                                 Return False
                             End Try
@@ -263,6 +263,7 @@ Partial Public Class DroneDoc
                     NewInFiles.Items.RemoveAt(0)
                     RefreshTheCounters()
                     ImportANewFile()
+                    Exit Sub
                 Else
 
                     If Not Automode Then
@@ -285,12 +286,14 @@ Partial Public Class DroneDoc
                                         Else
                                             NewInFiles.Items.RemoveAt(0)
                                             ImportANewFile()
+                                            Exit Sub
                                         End If
                                     End Try
                                 Loop While retry = True
                             Else
                                 NewInFiles.Items.RemoveAt(0)
                                 ImportANewFile()
+                                Exit Sub
                             End If
                         End If
 
@@ -309,9 +312,9 @@ Partial Public Class DroneDoc
                     If Not Automode Then
 
                         MsgBox("The file " & NewInFiles.Items(0).ToString & " is already listed." & vbCrLf & vbCrLf & "Double file will be skipped!", MsgBoxStyle.OkOnly, "Double file will be skipped!")
-                        NewInFiles.Items.RemoveAt(0)
-                        ImportANewFile()
                     End If
+                    NewInFiles.Items.RemoveAt(0)
+                    ImportANewFile()
                 Else
 
                     'Windows Version / Ubuntu Solution
@@ -326,7 +329,13 @@ Partial Public Class DroneDoc
 
                 counterLTC = 1
 
-                LIST_NEW_MEDIA_FILE(NewInFiles.Items(0).ToString, CMDMode)
+                ' A file that fails again is skipped, and the next one is imported.
+                Try
+                    LIST_NEW_MEDIA_FILE(NewInFiles.Items(0).ToString, CMDMode)
+                Catch ex2 As Exception
+                    NewInFiles.Items.RemoveAt(0)
+                    ImportANewFile()
+                End Try
 
             End Try
         Else
@@ -410,7 +419,7 @@ Partial Public Class DroneDoc
 
                 WriteTextfileCMD(Application.UserAppDataPath, "ffmpeg_cmd.bat", tmplcmdline & Environment.NewLine & ">&2 echo FERTIG")
                 Threading.Thread.Sleep(100)
-                Dim process As New Process() ' not disposed: under Mono that ends the output events
+                Dim process As New Process() ' not disposed: that would end the output events
                     AddHandler process.ErrorDataReceived, AddressOf Process_OutputDataReceived_L
                     AddHandler process.OutputDataReceived, AddressOf Process_OutputDataReceived_L
                     With process.StartInfo
@@ -428,7 +437,7 @@ Partial Public Class DroneDoc
                     process.BeginOutputReadLine()
             Else
 
-                Dim process As New Process() ' not disposed: under Mono that ends the output events
+                Dim process As New Process() ' not disposed: that would end the output events
                     AddHandler process.ErrorDataReceived, AddressOf Process_OutputDataReceived_L
                     AddHandler process.OutputDataReceived, AddressOf Process_OutputDataReceived_L
                     With process.StartInfo
@@ -623,7 +632,7 @@ Partial Public Class DroneDoc
         is_FIRST_LTC = True
         firstLTC_Fertig = False
         Dim WavFile As String = Application.UserAppDataPath & "\ltc_track.wav"
-        Dim process As New Process() ' not disposed: under Mono that ends the output events
+        Dim process As New Process() ' not disposed: that would end the output events
             AddHandler process.ErrorDataReceived, AddressOf Process_OutputDataReceived_LTC
             AddHandler process.OutputDataReceived, AddressOf Process_OutputDataReceived_LTC
             With process.StartInfo

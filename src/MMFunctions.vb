@@ -184,6 +184,8 @@ Module MMFunctions
 NoLongerNecessary:
             .Close()
             reader = Nothing
+            ' Without a fitting LtcChange value there is no timecode, as without an XML.
+            If CurrentTC = Nothing Then Return New TimeSpan(0)
             ' The value holds four two-digit pairs read from the right: hours at 7, minutes at 5,
             ' seconds at 3, frames at 1. Frames become milliseconds via framerate, which here is
             ' plain frames per second, not times 1000. Example: "12304501" at 25 gives 01:45:30
@@ -254,8 +256,11 @@ NoLongerNecessary:
         ' not held open by the returned image.
         Dim bytes = System.IO.File.ReadAllBytes(path)
         Using ms = New System.IO.MemoryStream(bytes)
-            Dim sourceImage As Image = Image.FromStream(ms)
-            Return sourceImage
+            ' The image needs its stream as long as it lives, so a copy that owns its pixels is
+            ' returned.
+            Using sourceImage As Image = Image.FromStream(ms)
+                Return New Bitmap(sourceImage)
+            End Using
         End Using
     End Function
 

@@ -21,7 +21,7 @@ Public Class ImportTests
         Check(Column(row, 4) = "1920" And Column(row, 5) = "1080" And Column(row, 6) = "25000", "size and fps x1000")
         Check(Column(row, 7) = "00:00:02:00" And Column(row, 14) = "50", "duration and frame count, got " & Column(row, 7) & " " & Column(row, 14))
         Check(Column(row, 8) = "p" And Column(row, 9) = "25p" And Column(row, 10) = "8", "mode and bit depth")
-        Check(Column(row, 11) = "Kill Details, Interlace", "effects for 25i output, got " & Column(row, 11))
+        Check(Column(row, 11) = "Interlace", "effects for 25i output, got " & Column(row, 11))
         Check(Column(row, 12) = "READY" And main.RQ_Waiting_Count.Text = "1", "READY and counted")
     End Sub
 
@@ -37,6 +37,11 @@ Public Class ImportTests
         Check(Column(xmpRow, 2) = "14:20:00:05" And Column(xmpRow, 3) = "XMP", "XMP TC, got " & Column(xmpRow, 2))
         Check(Column(xmpRow, 4) = "3840" And Column(xmpRow, 6) = "29970" And Column(xmpRow, 9) = "29.97p", "UHD 29.97p")
         Check(Column(xmpRow, 11).Contains("Resize"), "a UHD clip is resized")
+        main.OUT_FPS.SelectedItem = "29.97i"
+        Check(Column(xmpRow, 11) = "Resize, Interlace", "29.97p to 29.97i needs no Interpolate, got " & Column(xmpRow, 11))
+        Dim noLtc As String = Clip1080p25(Path.Combine("sony", "C0002.MP4"))
+        File.WriteAllText(Path.Combine(Folder, "sony", "C0002M01.XML"), "<NonRealTimeMeta><Duration value=""50""/></NonRealTimeMeta>")
+        Check(Column(Import(main, noLtc), 3) = "NO TC FOUND", "a Sony XML without LtcChange gives no TC")
     End Sub
 
     Public Sub LtcOnTheSecondAudioTrackGivesTheStartTimecode()
@@ -71,19 +76,24 @@ Public Class ImportTests
         Using boxes As New MessageBoxes
             Import(main, clip, Path.Combine(Folder, "notes.txt"))
             Import(main, clip)
-            Import(main, audioOnly)
-            Check(boxes.Titles.SequenceEqual({"Import not possible for some file(s)!", "Double file will be skipped!", "File skipped during I/O file reading error!"}), "skipped .txt, double file, no video: " & String.Join("|", boxes.Titles))
+            main.Automode = True
+            Import(main, clip)
+            main.Automode = False
+            boxes.Answer = DialogResult.No
+            Import(main, Clip1080p25("odd(1).mov"), audioOnly, Clip1080p25("after.mov"), MakeClip("last.mov", "-f lavfi -i testsrc=size=1280x720:rate=50 -t 1 -c:v libx264 -preset ultrafast"))
+            Check(boxes.Titles.SequenceEqual({"Import not possible for some file(s)!", "Double file will be skipped!", "Filename with illegal characters!", "File skipped during I/O file reading error!"}), "skipped .txt, double file, declined rename, no video: " & String.Join("|", boxes.Titles))
         End Using
-        Check(main.FileList.Items.Count = 2 And main.FileList.Items(1).SubItems(12).Text = "I/O ERROR", "one READY row and one I/O ERROR row")
-        Check(main.RQ_Total_Count.Text = "2" And main.RQ_Error_Count.Text = "1", "counters")
+        Check(Not WaitFor(Function() main.FileList.Items.Count > 4, 3), "each file is listed once")
+        Check(main.FileList.Items.Count = 4 And main.FileList.Items(1).SubItems(12).Text = "I/O ERROR" And main.FileList.Items(3).SubItems(4).Text = "1280", "READY, I/O ERROR and two READY rows")
+        Check(main.RQ_Total_Count.Text = "4" And main.RQ_Error_Count.Text = "1", "counters")
         main.FileList.Items(1).Selected = True
         Using boxes As New MessageBoxes
             boxes.Answer = DialogResult.No
             GetType(DroneDoc).GetMethod("Form1_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, {main, New KeyEventArgs(Keys.Delete)})
-            Check(main.FileList.Items.Count = 2, "No keeps the clips")
+            Check(main.FileList.Items.Count = 4, "No keeps the clips")
             boxes.Answer = DialogResult.Yes
             main.Button2.PerformClick()
-            Check(boxes.Titles.Distinct.SequenceEqual({"Remove selection from queue?"}) And main.FileList.Items.Count = 1, "Delete asks, Yes removes the selected clip")
+            Check(boxes.Titles.Distinct.SequenceEqual({"Remove selection from queue?"}) And main.FileList.Items.Count = 3, "Delete asks, Yes removes the selected clip")
         End Using
     End Sub
 

@@ -18,8 +18,8 @@ Public Class RenderTests
     End Function
 
     ''' <summary>ffprobe's answer, a line a stream: codec, size, field order, rate; then the start TC.</summary>
-    Public Shared Function Probe(file As String) As String
-        Dim info As New ProcessStartInfo("ffprobe", "-v error -show_entries stream=codec_name,channels,width,height,r_frame_rate,field_order:stream_tags=timecode:format_tags=timecode -of compact=p=0:nk=1 """ & file.Replace("\", "/") & """") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+    Public Shared Function Probe(file As String, Optional entries As String = "stream=codec_name,channels,width,height,r_frame_rate,field_order:stream_tags=timecode:format_tags=timecode") As String
+        Dim info As New ProcessStartInfo("ffprobe", "-v error -show_entries " & entries & " -of compact=p=0:nk=1 """ & file.Replace("\", "/") & """") With {.UseShellExecute = False, .RedirectStandardOutput = True}
         Using ffprobe As Process = Process.Start(info)
             Return ffprobe.StandardOutput.ReadToEnd.Trim
         End Using
@@ -38,6 +38,15 @@ Public Class RenderTests
         main.FileList.Items(0).Focused = True
         GetType(DroneDoc).GetMethod("FileList_MouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, {main.FileList, Nothing})
         Check(WaitFor(Function() File.Exists(report)) AndAlso File.ReadAllText(report).Trim Like "explorer.exe started: /select,*render_DNxHD120_1080i50.mov", "double-click shows the output in Explorer")
+        ' ProRes 422 HQ, a clip of 51 frames taken as 25 fps real time, the log left unscrolled
+        main.CodecCB.SelectedIndex = 2
+        main.INUTFPS_SET.SelectedIndex = 1
+        main.ScrollDuringRender.Checked = True
+        ImportTests.Import(main, MakeClip("hq.mov", "-f lavfi -i testsrc=size=1920x1080:rate=25 -f lavfi -i sine -t 2.04 -c:v libx264 -preset ultrafast -pix_fmt yuv420p -c:a aac"))
+        Check(RenderAll(main).SequenceEqual({"DONE", "DONE"}), "the unscrolled log still ends the clip")
+        output = main.FileList.Items(1).SubItems(13).Text
+        Check(Probe(output, "stream=codec_name,profile,pix_fmt").StartsWith("prores|HQ|yuv422p10le" & vbLf), "ProRes 422 HQ 10-bit, got " & Probe(output, "stream=codec_name,profile,pix_fmt"))
+        Check(Math.Abs(CDbl(Val(Probe(output, "format=duration"))) - 2.04) < 0.03, "cut to 2.04 s, got " & Probe(output, "format=duration"))
     End Sub
 
     Public Sub MissingSourceEndsFailed()

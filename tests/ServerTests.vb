@@ -55,6 +55,7 @@ Public Class ServerTests
             Check(servers.Stored("demo-uses").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length = 1, "a demo start is recorded")
             Check(third.UpdateTheCounter(0) = -1, "nothing below 1 is sent")
         End Using
+        Check(DroneDocPro.My.MyProject.Forms.DroneDoc.UpdateTheCounter(3) = -1, "a server that cannot be reached gives -1")
     End Sub
 
 End Class
