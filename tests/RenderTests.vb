@@ -17,7 +17,7 @@ Public Class RenderTests
         Return main.FileList.Items.Cast(Of ListViewItem).Select(Function(r) r.SubItems(12).Text).ToArray
     End Function
 
-    ''' <summary>ffprobe's answer, a line a stream: codec, size, field order, rate; then the start TC.</summary>
+    ''' <summary>ffprobe's answer for the given entries; by default a line a stream: codec, size, field order, rate; then the start TC.</summary>
     Public Shared Function Probe(file As String, Optional entries As String = "stream=codec_name,channels,width,height,r_frame_rate,field_order:stream_tags=timecode:format_tags=timecode") As String
         Dim info As New ProcessStartInfo("ffprobe", "-v error -show_entries " & entries & " -of compact=p=0:nk=1 """ & file.Replace("\", "/") & """") With {.UseShellExecute = False, .RedirectStandardOutput = True}
         Using ffprobe As Process = Process.Start(info)
@@ -45,8 +45,9 @@ Public Class RenderTests
         ImportTests.Import(main, MakeClip("hq.mov", "-f lavfi -i testsrc=size=1920x1080:rate=25 -f lavfi -i sine -t 2.04 -c:v libx264 -preset ultrafast -pix_fmt yuv420p -c:a aac"))
         Check(RenderAll(main).SequenceEqual({"DONE", "DONE"}), "the unscrolled log still ends the clip")
         output = main.FileList.Items(1).SubItems(13).Text
-        Check(Probe(output, "stream=codec_name,profile,pix_fmt").StartsWith("prores|HQ|yuv422p10le" & vbLf), "ProRes 422 HQ 10-bit, got " & Probe(output, "stream=codec_name,profile,pix_fmt"))
-        Check(Math.Abs(CDbl(Val(Probe(output, "format=duration"))) - 2.04) < 0.03, "cut to 2.04 s, got " & Probe(output, "format=duration"))
+        Dim video As String = Probe(output, "stream=codec_name,profile,pix_fmt"), duration As String = Probe(output, "format=duration")
+        Check(video.StartsWith("prores|HQ|yuv422p10le" & vbLf), "ProRes 422 HQ 10-bit, got " & video)
+        Check(Math.Abs(Val(duration) - 2.04) < 0.03, "cut to 2.04 s, got " & duration)
     End Sub
 
     Public Sub MissingSourceEndsFailed()
