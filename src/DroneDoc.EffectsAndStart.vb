@@ -209,7 +209,7 @@ Partial Public Class DroneDoc
 
         End If
     End Sub
-    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles START_BTN.Click
+    Private Sub START_BTN_Click(sender As Object, e As EventArgs) Handles START_BTN.Click
         ' The view switches to the converter panel even when the directory check below exits.
         Button5.Image = My.Resources.ico_menue
         Converter.Visible = True

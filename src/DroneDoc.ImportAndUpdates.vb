@@ -196,7 +196,7 @@ Partial Public Class DroneDoc
     End Sub
 
 
-    Private Sub ListView1_DragEnter(sender As System.Object, e As System.Windows.Forms.DragEventArgs) Handles FileList.DragEnter
+    Private Sub FileList_DragEnter(sender As System.Object, e As System.Windows.Forms.DragEventArgs) Handles FileList.DragEnter
         If Not Automode = True Then
             If e.Data.GetDataPresent(DataFormats.FileDrop) Then
                 e.Effect = DragDropEffects.Copy
@@ -206,7 +206,7 @@ Partial Public Class DroneDoc
         End If
     End Sub
 
-    Public Sub ListView1_DragDrop(sender As System.Object, e As System.Windows.Forms.DragEventArgs) Handles FileList.DragDrop
+    Public Sub FileList_DragDrop(sender As System.Object, e As System.Windows.Forms.DragEventArgs) Handles FileList.DragDrop
         If Not Automode = True Then
             Dim Filearray As String() = e.Data.GetData(DataFormats.FileDrop)
             GetAllFiles(Filearray)
@@ -507,7 +507,7 @@ Partial Public Class DroneDoc
         AppendLogLine_L(e.Data)
     End Sub
 
-    Private Sub LB_GetInfos_L(sender As Object, e As EventArgs) Handles LB_GetInfos.SelectedIndexChanged
+    Private Sub LB_GetInfos_SelectedIndexChanged(sender As Object, e As EventArgs) Handles LB_GetInfos.SelectedIndexChanged
         If LB_GetInfos.Items.Count = 0 Then Exit Sub
         CheckV2I_CurrentLine_L(LB_GetInfos.Items(LB_GetInfos.Items.Count - 1))
     End Sub

@@ -88,7 +88,7 @@ Partial Public Class DroneDoc
     ''' Always reads the newest log line rather than the selected one, so any selection change
     ''' re-checks the latest encoder output.
     ''' </summary>
-    Private Sub Video2PNG_R_(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Video2PNG_R.SelectedIndexChanged
+    Private Sub Video2PNG_R_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Video2PNG_R.SelectedIndexChanged
         If Video2PNG_R.Items.Count = 0 Then Exit Sub
         CheckV2I_CurrentLine_R(Video2PNG_R.Items(Video2PNG_R.Items.Count - 1))
     End Sub
@@ -298,7 +298,7 @@ Partial Public Class DroneDoc
         End Try
     End Sub
 
-    Private Sub Button4_Click_1(sender As Object, e As EventArgs) Handles Button4.Click
+    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
         MsgBox("DRONEDOC PRO®, version " & My.Application.Info.Version.ToString() & vbNewLine & vbNewLine &
                "© 2019-" & Format(Now, "yyyy") & " NORTHWIND STUDIO, Alex Sample (programmer, gui designer)" & vbNewLine &
                "The DRONEDOC PRO® word and design mark is a registered trademark registered by Alex Sample." & vbNewLine & vbNewLine &
@@ -311,7 +311,7 @@ Partial Public Class DroneDoc
                "My personal effort with this tool is the month-long research of the commands with all the back-testings. You can render without buying a serial number (watermarked). If you want to have full access, you have to buy serial number at https://www.shop.example")
     End Sub
 
-    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles UpdateBTN.Click
+    Private Sub UpdateBTN_Click(sender As Object, e As EventArgs) Handles UpdateBTN.Click
         System.Diagnostics.Process.Start(Application.StartupPath & "\DroneDocProUpdater.exe")
     End Sub
     ''' <summary>
@@ -331,7 +331,7 @@ Partial Public Class DroneDoc
         SaveReloadMySetting()
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs) Handles PersnalFileSuffixCB.CheckedChanged
+    Private Sub PersnalFileSuffixCB_CheckedChanged(sender As Object, e As EventArgs) Handles PersnalFileSuffixCB.CheckedChanged
         If PersnalFileSuffixCB.Checked = True Then
             PersnalFileSuffixCB.Image = My.Resources.ico_ON
             FilenameSuffix.Enabled = True
@@ -348,7 +348,7 @@ Partial Public Class DroneDoc
     ''' Switches between the converter panel and the global settings panel; the button icon shows
     ''' the way back.
     ''' </summary>
-    Private Sub Button5_Click_1(sender As Object, e As EventArgs) Handles Button5.Click
+    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
         If Converter.Visible = True Then
             Button5.Image = My.Resources.ico_goBack
             Settings_Global_PNL.Visible = True

@@ -28,7 +28,7 @@ Partial Public Class DroneDoc
     Private Sub Label38_Click(sender As Object, e As EventArgs) Handles Label38.Click
         INUTFPS_SET.DroppedDown = True
     End Sub
-    Private Sub Label3_Click(sender As Object, e As EventArgs) Handles Codec_LBL.Click
+    Private Sub Codec_LBL_Click(sender As Object, e As EventArgs) Handles Codec_LBL.Click
         CodecCB.DroppedDown = True
     End Sub
     ''' <summary>
@@ -82,7 +82,7 @@ Partial Public Class DroneDoc
             Next
         End If
     End Sub
-    Private Sub ColorDepth_LBL_Click_1(sender As Object, e As EventArgs) Handles ColorDepth_LBL.Click
+    Private Sub ColorDepth_LBL_Click(sender As Object, e As EventArgs) Handles ColorDepth_LBL.Click
         ColorDepth_CB.DroppedDown = True
     End Sub
     Private Sub ColorDepth_CB_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ColorDepth_CB.SelectedIndexChanged
@@ -92,10 +92,10 @@ Partial Public Class DroneDoc
             SaveReloadMySetting()
         End If
     End Sub
-    Private Sub Label20_Click(sender As Object, e As EventArgs) Handles P2I_LBL.Click
+    Private Sub P2I_LBL_Click(sender As Object, e As EventArgs) Handles P2I_LBL.Click
         P2I_CB.DroppedDown = True
     End Sub
-    Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles P2I_CB.SelectedIndexChanged
+    Private Sub P2I_CB_SelectedIndexChanged(sender As Object, e As EventArgs) Handles P2I_CB.SelectedIndexChanged
         P2I_LBL.Text = P2I_CB.SelectedItem.ToString
         If Not isSettingUp Then
             My.Settings.P2ISetting = P2I_CB.SelectedItem.ToString
@@ -126,7 +126,7 @@ Partial Public Class DroneDoc
         End If
     End Sub
 
-    Private Sub Form1_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub DroneDoc_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyValue = Keys.Delete Then
             ' Delete triggers removal only when at least one clip is selected.
             If FileList.SelectedItems.Count > 0 Then Button2.PerformClick()
@@ -347,7 +347,7 @@ Partial Public Class DroneDoc
     Private Sub Process_CMDTest_OutputData(ByVal sender As Object, ByVal e As DataReceivedEventArgs)
         CMDTest_AppendLogLine(e.Data)
     End Sub
-    Private Sub CMDTEST_GetInfos_L(sender As Object, e As EventArgs) Handles CMDTEST_GetInfos.SelectedIndexChanged
+    Private Sub CMDTEST_GetInfos_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CMDTEST_GetInfos.SelectedIndexChanged
         If CMDTEST_GetInfos.Items.Count = 0 Then Exit Sub
         CMDTest_CurrentLine(CMDTEST_GetInfos.Items(CMDTEST_GetInfos.Items.Count - 1))
     End Sub

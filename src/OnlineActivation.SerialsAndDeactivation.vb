@@ -413,7 +413,7 @@ Partial Public Class OnlineActivation
         OriginOfKnowAboutIt.Text = FindUs_CB.SelectedItem.ToString
     End Sub
 
-    Private Sub Label40_Click(sender As Object, e As EventArgs) Handles OriginOfKnowAboutIt.Click
+    Private Sub OriginOfKnowAboutIt_Click(sender As Object, e As EventArgs) Handles OriginOfKnowAboutIt.Click
         FindUs_CB.DroppedDown = True
     End Sub
 

@@ -304,7 +304,7 @@ Partial Public Class OnlineActivation
         tmp_PW = PW.Text
     End Sub
 
-    Private Sub Label5_Click(sender As Object, e As EventArgs) Handles SetNewPassword_BTN.Click
+    Private Sub SetNewPassword_BTN_Click(sender As Object, e As EventArgs) Handles SetNewPassword_BTN.Click
         If Not SignIn_MailAdress.Text Like "?*@?*.??*" Then
             MsgBox("Please enter a valid email address And try it again!", , "No valid email address entered!") : Exit Sub
         End If

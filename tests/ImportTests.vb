@@ -89,7 +89,7 @@ Public Class ImportTests
         main.FileList.Items(1).Selected = True
         Using boxes As New MessageBoxes
             boxes.Answer = DialogResult.No
-            GetType(DroneDoc).GetMethod("Form1_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, {main, New KeyEventArgs(Keys.Delete)})
+            GetType(DroneDoc).GetMethod("DroneDoc_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, {main, New KeyEventArgs(Keys.Delete)})
             Check(main.FileList.Items.Count = 4, "No keeps the clips")
             boxes.Answer = DialogResult.Yes
             main.Button2.PerformClick()
