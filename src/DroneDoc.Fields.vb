@@ -1,5 +1,4 @@
 Imports System.Runtime.InteropServices
-Imports System.Windows.Forms.Design.AxImporter
 Imports Microsoft.VisualBasic.CompilerServices
 
 Partial Public Class DroneDoc

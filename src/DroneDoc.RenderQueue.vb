@@ -4,8 +4,6 @@ Imports System.IO
 Imports System.Runtime.InteropServices
 Imports System.Threading
 Imports MediaInfoDotNet
-Imports DroneDocPro.ByteSizeLib
-Imports DroneDocPro.biteShift_API
 Imports System.ComponentModel
 Imports System.Management
 Imports Microsoft.VisualBasic.FileIO

@@ -1,7 +1,7 @@
 Imports System.Net
 Imports System.IO
 Imports DroneDocPro.DDocCrypt.AESCrypter
-Imports MMFunctions
+Imports DroneDocPro.MMFunctions
 
 Partial Public Class OnlineActivation
     Inherits System.Windows.Forms.Form
