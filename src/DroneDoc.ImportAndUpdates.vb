@@ -14,10 +14,6 @@ Partial Public Class DroneDoc
     Inherits System.Windows.Forms.Form
 
 
-    'Temporary Variables for Ubuntu Solution START
-    'Temporary Variables for Ubuntu Solution STOP
-
-
     Public Function UpdaterUpdateAvailible() As Boolean
         If PingTest() = True Then
             Try
@@ -59,10 +55,9 @@ Partial Public Class DroneDoc
                                     Return False
                                 End Try
 
-                                Dim fileURL As String = CheckURL
                                 Dim FileTOSave As String = Application.StartupPath & "\DroneDocProUpdater.exe"
                                 Using client As New System.Net.WebClient
-                                    client.DownloadFile(fileURL, FileTOSave)
+                                    client.DownloadFile(CheckURL, FileTOSave)
                                 End Using
                                 Threading.Thread.Sleep(1000)
                             End If
@@ -95,10 +90,9 @@ Partial Public Class DroneDoc
                                 Return False
                             End Try
 
-                            Dim fileURL As String = ServiceURL
                             Dim FileTOSave As String = Application.StartupPath & "\ffmpeg.exe"
                             Using client As New System.Net.WebClient
-                                client.DownloadFile(fileURL, FileTOSave)
+                                client.DownloadFile(ServiceURL, FileTOSave)
                             End Using
                             Threading.Thread.Sleep(1000)
                     End Select

@@ -15,8 +15,6 @@ Partial Public Class DroneDoc
     Inherits System.Windows.Forms.Form
 
     Private Sub VIDEO2PNGSEQUENCE_R(ByVal Videofile As ListViewItem, Optional ByVal CMD_Mode As Integer = 0)
-        Dim ActivObj As Boolean = True
-
         isrendering = True
         Video2PNG_R.Items.Clear()
         Currentitem = Videofile
@@ -300,7 +298,7 @@ Partial Public Class DroneDoc
             If CodecCB.SelectedIndex = 0 Then ' DNxHD 120
                 If ColorDepth_CB.SelectedIndex = 0 Then
                     Try
-                        If CInt(Videofile.SubItems(10).Text) <> "8" Then
+                        If CInt(Videofile.SubItems(10).Text) <> 8 Then
                             GoTo DNXHD_185x
                         End If
                     Catch ex As Exception
@@ -335,7 +333,7 @@ DNXHD_185x:
             ElseIf CodecCB.SelectedIndex = 2 Then ' proresHQ
                 If ColorDepth_CB.SelectedIndex = 0 Then
                     Try
-                        If CInt(Videofile.SubItems(10).Text) <> "8" Then
+                        If CInt(Videofile.SubItems(10).Text) <> 8 Then
                             GoTo PRORES_4444
                         End If
                     Catch ex As Exception
@@ -384,7 +382,7 @@ PRORES_4444:
             ElseIf CodecCB.SelectedIndex = 6 Then
                 If ColorDepth_CB.SelectedIndex = 0 Then
                     Try
-                        If CInt(Videofile.SubItems(10).Text) <> "8" Then
+                        If CInt(Videofile.SubItems(10).Text) <> 8 Then
                             GoTo DNXHD_185xMXF
                         End If
                     Catch ex As Exception
@@ -434,7 +432,7 @@ DNXHD_185xMXF:
             ElseIf CodecCB.SelectedIndex = 10 Then
                 If ColorDepth_CB.SelectedIndex = 0 Then
                     Try
-                        If CInt(Videofile.SubItems(10).Text) <> "8" Then
+                        If CInt(Videofile.SubItems(10).Text) <> 8 Then
                             GoTo DNXHD_185xOPATOM
                         End If
                     Catch ex As Exception
@@ -535,8 +533,6 @@ DNXHD_185xOPATOM:
                 Dim file_final As String = Application.StartupPath & "\ddpro_tmp\Logo_" & CStr(LOGO_WIDTH) & "_" & CStr(LOGO_HEIGHT) & ".png"
                 Logo.Save(file_final, System.Drawing.Imaging.ImageFormat.Png)
                 Logo.Dispose()
-
-                file_final = Application.StartupPath & "\ddpro_tmp\Logo_" & CStr(LOGO_WIDTH) & "_" & CStr(LOGO_HEIGHT) & ".png"
 
                 LOGOFILTER &= "-vf " & Chr(34) & "movie='ddpro_tmp/" & Path.GetFileName(file_final) & "'[watermark];[in][watermark]overlay=x=(main_w-overlay_w)/2:y=(main_h-overlay_h)/2,"
 
@@ -645,37 +641,37 @@ HARD_DROP:
                 NEW_OUTPUT = (MMFunctions.MillisecondsFromTC(Videofile.SubItems(7).Text, CInt(Videofile.SubItems(6).Text)).TotalMilliseconds / (FPSFACTOR) * CInt(Videofile.SubItems(6).Text))
                 OUTPUT_TC = Split(MMFunctions.TimecodeFromMilliseconds(NEW_OUTPUT, CInt(Videofile.SubItems(6).Text)), ":")
                 CUT_TIME = " -t " & OUTPUT_TC(0) & ":" & OUTPUT_TC(1) & ":" & OUTPUT_TC(2) & "." & Format(MMFunctions.MillisecondsFromTC("00:00:00:" & OUTPUT_TC(3), CInt(Videofile.SubItems(6).Text)).TotalMilliseconds, "000")
-            ElseIf CInt(Videofile.SubItems(6).Text) <= "24000" And OUT_FPS.SelectedIndex = 0 Then
+            ElseIf CInt(Videofile.SubItems(6).Text) <= 24000 And OUT_FPS.SelectedIndex = 0 Then
                 Dim NEW_OUTPUT As Long
                 Dim OUTPUT_TC() As String
                 NEW_OUTPUT = (MMFunctions.MillisecondsFromTC(Videofile.SubItems(7).Text, CInt(Videofile.SubItems(6).Text)).TotalMilliseconds / 25000 * CInt(Videofile.SubItems(6).Text))
                 OUTPUT_TC = Split(MMFunctions.TimecodeFromMilliseconds(NEW_OUTPUT, CInt(Videofile.SubItems(6).Text)), ":")
                 CUT_TIME = " -t " & OUTPUT_TC(0) & ":" & OUTPUT_TC(1) & ":" & OUTPUT_TC(2) & "." & Format(MMFunctions.MillisecondsFromTC("00:00:00:" & OUTPUT_TC(3), CInt(Videofile.SubItems(6).Text)).TotalMilliseconds, "000")
-            ElseIf CInt(Videofile.SubItems(6).Text) <= "24000" And OUT_FPS.SelectedIndex = 6 Then
+            ElseIf CInt(Videofile.SubItems(6).Text) <= 24000 And OUT_FPS.SelectedIndex = 6 Then
                 Dim NEW_OUTPUT As Long
                 Dim OUTPUT_TC() As String
                 NEW_OUTPUT = (MMFunctions.MillisecondsFromTC(Videofile.SubItems(7).Text, CInt(Videofile.SubItems(6).Text)).TotalMilliseconds / 25000 * CInt(Videofile.SubItems(6).Text))
                 OUTPUT_TC = Split(MMFunctions.TimecodeFromMilliseconds(NEW_OUTPUT, CInt(Videofile.SubItems(6).Text)), ":")
                 CUT_TIME = " -t " & OUTPUT_TC(0) & ":" & OUTPUT_TC(1) & ":" & OUTPUT_TC(2) & "." & Format(MMFunctions.MillisecondsFromTC("00:00:00:" & OUTPUT_TC(3), CInt(Videofile.SubItems(6).Text)).TotalMilliseconds, "000")
-            ElseIf CInt(Videofile.SubItems(6).Text) = "25000" And OUT_FPS.SelectedIndex = 4 Then
+            ElseIf CInt(Videofile.SubItems(6).Text) = 25000 And OUT_FPS.SelectedIndex = 4 Then
                 Dim NEW_OUTPUT As Long
                 Dim OUTPUT_TC() As String
                 NEW_OUTPUT = (MMFunctions.MillisecondsFromTC(Videofile.SubItems(7).Text, CInt(Videofile.SubItems(6).Text)).TotalMilliseconds / 23976 * CInt(Videofile.SubItems(6).Text))
                 OUTPUT_TC = Split(MMFunctions.TimecodeFromMilliseconds(NEW_OUTPUT, CInt(Videofile.SubItems(6).Text)), ":")
                 CUT_TIME = " -t " & OUTPUT_TC(0) & ":" & OUTPUT_TC(1) & ":" & OUTPUT_TC(2) & "." & Format(MMFunctions.MillisecondsFromTC("00:00:00:" & OUTPUT_TC(3), CInt(Videofile.SubItems(6).Text)).TotalMilliseconds, "000")
-            ElseIf CInt(Videofile.SubItems(6).Text) = "25000" And OUT_FPS.SelectedIndex = 5 Then
+            ElseIf CInt(Videofile.SubItems(6).Text) = 25000 And OUT_FPS.SelectedIndex = 5 Then
                 Dim NEW_OUTPUT As Long
                 Dim OUTPUT_TC() As String
                 NEW_OUTPUT = (MMFunctions.MillisecondsFromTC(Videofile.SubItems(7).Text, CInt(Videofile.SubItems(6).Text)).TotalMilliseconds / 24000 * CInt(Videofile.SubItems(6).Text))
                 OUTPUT_TC = Split(MMFunctions.TimecodeFromMilliseconds(NEW_OUTPUT, CInt(Videofile.SubItems(6).Text)), ":")
                 CUT_TIME = " -t " & OUTPUT_TC(0) & ":" & OUTPUT_TC(1) & ":" & OUTPUT_TC(2) & "." & Format(MMFunctions.MillisecondsFromTC("00:00:00:" & OUTPUT_TC(3), CInt(Videofile.SubItems(6).Text)).TotalMilliseconds, "000")
-            ElseIf CInt(Videofile.SubItems(6).Text) > "30000" And OUT_FPS.SelectedIndex > 3 And OUT_FPS.SelectedIndex < 9 Then '60 fps output
+            ElseIf CInt(Videofile.SubItems(6).Text) > 30000 And OUT_FPS.SelectedIndex > 3 And OUT_FPS.SelectedIndex < 9 Then '60 fps output
                 Dim NEW_OUTPUT As Long
                 Dim OUTPUT_TC() As String
                 NEW_OUTPUT = (MMFunctions.MillisecondsFromTC(Videofile.SubItems(7).Text, CInt(Videofile.SubItems(6).Text)).TotalMilliseconds / (OutFPS_DBL * 1000) * CInt(Videofile.SubItems(6).Text))
                 OUTPUT_TC = Split(MMFunctions.TimecodeFromMilliseconds(NEW_OUTPUT, CInt(Videofile.SubItems(6).Text)), ":")
                 CUT_TIME = " -t " & OUTPUT_TC(0) & ":" & OUTPUT_TC(1) & ":" & OUTPUT_TC(2) & "." & Format(MMFunctions.MillisecondsFromTC("00:00:00:" & OUTPUT_TC(3), CInt(Videofile.SubItems(6).Text)).TotalMilliseconds, "000")
-            ElseIf CInt(Videofile.SubItems(6).Text) > "60000" And OUT_FPS.SelectedIndex < 3 Then 'HFR => 25/30p
+            ElseIf CInt(Videofile.SubItems(6).Text) > 60000 And OUT_FPS.SelectedIndex < 3 Then 'HFR => 25/30p
                 Dim NEW_OUTPUT As Long
                 Dim OUTPUT_TC() As String
                 NEW_OUTPUT = (MMFunctions.MillisecondsFromTC(Videofile.SubItems(7).Text, CInt(Videofile.SubItems(6).Text)).TotalMilliseconds / (OutFPS_DBL * 1000) * CInt(Videofile.SubItems(6).Text))

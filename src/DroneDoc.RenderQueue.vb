@@ -11,10 +11,6 @@ Imports Microsoft.VisualBasic.FileIO
 Partial Public Class DroneDoc
     Inherits System.Windows.Forms.Form
 
-#Region "Global variables LTC Extractor"
-    'Delegates for own Video2PNG and CMDTest
-
-#End Region
 #Region "Global variables Video2PNG_R"
     'Delegates for own Video2PNG_R
     Private Delegate Sub LogDelegate_LTC(message As String, addDateTime As Boolean)
@@ -110,9 +106,7 @@ Partial Public Class DroneDoc
             Try
                 ' Counted for every finished run, failed or not, and saved straight away so the
                 ' total survives a crash.
-                Dim preVal As Integer = My.Settings.ConvertedClips
-                preVal += 1
-                My.Settings.ConvertedClips = preVal
+                My.Settings.ConvertedClips += 1
                 My.Settings.Save()
                 My.Settings.Reload()
             Catch ex As Exception
@@ -178,8 +172,8 @@ Partial Public Class DroneDoc
                         Try
                             ' in_name may be wrapped in double quotes for the command line, so
                             ' they are stripped before the file is used.
-                            If FileSystem.FileExists(in_name.TrimStart(CType(Chr(34), Char)).TrimEnd(CType(Chr(34), Char))) Then
-                                FileSystem.DeleteFile(in_name.TrimStart(CType(Chr(34), Char)).TrimEnd(CType(Chr(34), Char)))
+                            If FileSystem.FileExists(in_name.Trim(ControlChars.Quote)) Then
+                                FileSystem.DeleteFile(in_name.Trim(ControlChars.Quote))
                             Else
                                 Exit Do
                             End If
@@ -206,7 +200,7 @@ Partial Public Class DroneDoc
 
         ' Progress lines look like "frame=  500 fps=...", and the number between the two markers
         ' is the frame count so far.
-        If TheLine.ToLower.ToLower.Contains("frame=") Then
+        If TheLine.ToLower.Contains("frame=") Then
             Dim topArray() As String = Split(TheLine, "frame=")
             Dim botArray() As String = Split(topArray(1), "fps=")
             Dim zahlframe As String = botArray(0).TrimStart(" ").TrimEnd(" ")

@@ -172,7 +172,7 @@ Partial Public Class DroneDoc
             Dim TMPWTCONVERTED As Integer = Replace(DDocCrypt.AESCrypter.AES_Decrypt(ReadWholeTextfile(Application.StartupPath & "\ClipsConversion.dll"), instr), "|||||", "").TrimEnd
             If IsNumeric(TMPWTCONVERTED) Then
                 If TMPWTCONVERTED > 0 Then
-                    My.Settings.ConvertedClips = CInt(My.Settings.ConvertedClips) + CInt(TMPWTCONVERTED)
+                    My.Settings.ConvertedClips += TMPWTCONVERTED
                     My.Settings.Save()
                     My.Settings.Reload()
                     RenderedClips += TMPWTCONVERTED
@@ -187,7 +187,7 @@ Partial Public Class DroneDoc
             If PingTest() Then
                 Dim tmpREturn As Integer = UpdateTheCounter(RenderedClips)
                 If tmpREturn > 0 Then
-                    My.Settings.ConvertedClips = "0"
+                    My.Settings.ConvertedClips = 0
                     My.Settings.Save()
                     My.Settings.Reload()
                 End If
