@@ -6,7 +6,7 @@ Imports System.Xml
 
 ''' <summary>
 ''' Helpers for timecode, frame and millisecond conversion, sidecar timecode reading, images,
-''' filenames and text files. FPS_59940 is always the frame rate times 1000.
+''' filenames and text files. FPS1000 is always the frame rate times 1000.
 ''' </summary>
 Module MMFunctions
 
@@ -14,28 +14,25 @@ Module MMFunctions
     ''' Convert milliseconds to timecode hh:mm:ss:ff
     ''' </summary>
     ''' <param name="MS">milli seconds (from timespan)</param>
-    ''' <param name="FPS_59940">framerate multiplied by 1000, 25000 = 25fps, 25976 = 25.976</param>
+    ''' <param name="FPS1000">framerate multiplied by 1000, 25000 = 25fps, 25976 = 25.976</param>
     ''' <returns>String Timecode hh:mm:ss:ff</returns>
-    Public Function TimecodeFromMilliseconds(ByVal MS As Long, Optional FPS_59940 As Integer = 25000) As String
+    Public Function TimecodeFromMilliseconds(ByVal MS As Long, Optional FPS1000 As Integer = 25000) As String
 
         Dim ts As TimeSpan = TimeSpan.FromMilliseconds(MS)
-        Dim TC As String
 
-        ' The "fff" part is the milliseconds as text, converted implicitly. ms * FPS_59940 /
+        ' The "fff" part is the milliseconds as text, converted implicitly. ms * FPS1000 /
         ' 1000000 gives frames. Example: 1520 ms at 25000 gives "00:00:01:13". "hh" drops whole
         ' days, so 25 hours shows as 01.
-        TC = ts.ToString("hh\:mm\:ss") & ":" & Format((ts.ToString("fff") / 1000000) * FPS_59940, "00")
-
-        Return TC
+        Return ts.ToString("hh\:mm\:ss") & ":" & Format((ts.ToString("fff") / 1000000) * FPS1000, "00")
     End Function
 
     ''' <summary>
     ''' Convert milliseconds to a readable time like 01h 02m 03s
     ''' </summary>
     ''' <param name="MS">milli seconds (from timespan)</param>
-    ''' <param name="FPS_59940">framerate multiplied by 1000, 25000 = 25fps, 25976 = 25.976</param>
+    ''' <param name="FPS1000">framerate multiplied by 1000, 25000 = 25fps, 25976 = 25.976</param>
     ''' <returns>String time hh mm ss</returns>
-    Public Function TimeFromMilliseconds(ByVal MS As Long, Optional FPS_59940 As Integer = 25000) As String
+    Public Function TimeFromMilliseconds(ByVal MS As Long, Optional FPS1000 As Integer = 25000) As String
 
         Dim ts As TimeSpan = TimeSpan.FromMilliseconds(MS)
         Dim h As Integer = CInt(ts.ToString("hh"))
@@ -63,9 +60,9 @@ Module MMFunctions
     ''' Checks stringformat and value limitation (h max 23, min 59...)
     ''' </summary>
     ''' <param name="TCString">timecode like hh:mm:ss:ff</param>
-    ''' <param name="FPS_59940">framerate multiplied by 1000, 25000 = 25fps, 25976 = 25.976</param>
+    ''' <param name="FPS1000">framerate multiplied by 1000, 25000 = 25fps, 25976 = 25.976</param>
     ''' <returns>True/False</returns>
-    Public Function CheckTCFormat(ByVal TCString As String, Optional FPS_59940 As Integer = 25000) As Boolean
+    Public Function CheckTCFormat(ByVal TCString As String, Optional FPS1000 As Integer = 25000) As Boolean
         Dim Timecode() As String = Split(TCString, ":")
 
         If CInt(Timecode(0)) > 23 Then Return False
@@ -74,7 +71,7 @@ Module MMFunctions
 
         ' At 25000 one frame is 40 ms, so frames up to 24 (960 ms) pass and 25 (1000 ms) fails.
         ' Fewer than four fields or non-numeric parts throw instead of returning False.
-        If (1000000 / FPS_59940) * CInt(Timecode(3)) > 999 Then Return False
+        If (1000000 / FPS1000) * CInt(Timecode(3)) > 999 Then Return False
 
         Return True
     End Function
@@ -83,16 +80,16 @@ Module MMFunctions
     ''' Convert Timecode in Format hh:mm:ss:ff to a timespan
     ''' </summary>
     ''' <param name="TC">Timecode like hh:mm:ss:ff</param>
-    ''' <param name="FPS_59940">framerate multiplied by 1000, 25000 = 25fps, 25976 = 25.976</param>
+    ''' <param name="FPS1000">framerate multiplied by 1000, 25000 = 25fps, 25976 = 25.976</param>
     ''' <returns>timespan</returns>
-    Public Function MillisecondsFromTC(ByVal TC As String, Optional FPS_59940 As Integer = 25000) As TimeSpan
+    Public Function MillisecondsFromTC(ByVal TC As String, Optional FPS1000 As Integer = 25000) As TimeSpan
         Dim ts As TimeSpan = New TimeSpan(2, 0, 0, 0) '2 days overdue = Error
 
         Try
             ' Any split or conversion failure, including fewer than four fields, returns the
             ' two-day span.
             Dim FulLTC() As String = Split(TC, ":")
-            ts = New TimeSpan(0, CInt(FulLTC(0)), CInt(FulLTC(1)), CInt(FulLTC(2)), (1000000 / FPS_59940) * CInt(FulLTC(3)))
+            ts = New TimeSpan(0, CInt(FulLTC(0)), CInt(FulLTC(1)), CInt(FulLTC(2)), (1000000 / FPS1000) * CInt(FulLTC(3)))
         Catch ex As Exception
             Return ts
         End Try
@@ -101,22 +98,22 @@ Module MMFunctions
     End Function
 
     ''' <param name="TC">Timecode string hh:mm:ss:ff</param>
-    ''' <param name="FPS_59940">Multiplied Framerate: 25000 = 25fps, 25976 = 25.976frames per second</param>
+    ''' <param name="FPS1000">Multiplied Framerate: 25000 = 25fps, 25976 = 25.976frames per second</param>
     ''' <returns>Frames as integer</returns>
     ''' <remarks>Returns the frames of 2 days if no valid timecode parsed</remarks>
-    Public Function FramesFromTC(ByVal TC As String, Optional FPS_59940 As Integer = 25000) As Integer
+    Public Function FramesFromTC(ByVal TC As String, Optional FPS1000 As Integer = 25000) As Integer
         Dim ts As TimeSpan = New TimeSpan(2, 0, 0, 0) '2 days overdue = Error
 
         Try
             Dim FulLTC() As String = Split(TC, ":")
-            ts = New TimeSpan(0, CInt(FulLTC(0)), CInt(FulLTC(1)), CInt(FulLTC(2)), (1000000 / FPS_59940) * CInt(FulLTC(3)))
+            ts = New TimeSpan(0, CInt(FulLTC(0)), CInt(FulLTC(1)), CInt(FulLTC(2)), (1000000 / FPS1000) * CInt(FulLTC(3)))
         Catch ex As Exception
             ' The two-day fallback gives 25000/1000000 * 172800000 = 4320000 frames at 25 fps.
             ' Example: "00:00:01:13" is 1520 ms, which gives 38 frames.
-            Return FPS_59940 / 1000 / 1000 * ts.TotalMilliseconds
+            Return FPS1000 / 1000 / 1000 * ts.TotalMilliseconds
         End Try
 
-        Return FPS_59940 / 1000 / 1000 * ts.TotalMilliseconds
+        Return FPS1000 / 1000 / 1000 * ts.TotalMilliseconds
 
     End Function
 
