@@ -230,7 +230,7 @@ Partial Public Class DroneDoc
                         If Not isrendering Then
                             ' The abort flag is cleared before the render starts.
                             abortme = False
-                            VIDEO2PNGSEQUENCE_R(lvi, CMDMode)
+                            RenderClip_R(lvi, CMDMode)
                             START_BTN.Image = My.Resources.ico_stop
                             Settings.Enabled = False
                             Exit For

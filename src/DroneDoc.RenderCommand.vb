@@ -14,7 +14,7 @@ Imports System.Diagnostics
 Partial Public Class DroneDoc
     Inherits System.Windows.Forms.Form
 
-    Private Sub VIDEO2PNGSEQUENCE_R(ByVal Videofile As ListViewItem, Optional ByVal CMD_Mode As Integer = 0)
+    Private Sub RenderClip_R(ByVal Videofile As ListViewItem, Optional ByVal CMD_Mode As Integer = 0)
         isrendering = True
         Video2PNG_R.Items.Clear()
         Currentitem = Videofile

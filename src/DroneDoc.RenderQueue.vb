@@ -189,7 +189,7 @@ Partial Public Class DroneDoc
             ' and the method returns.
             For Each itm As ListViewItem In FileList.Items
                 If itm.SubItems(12).Text = "READY" Then
-                    VIDEO2PNGSEQUENCE_R(itm, CMDMode)
+                    RenderClip_R(itm, CMDMode)
                     Exit Sub
                 End If
             Next
