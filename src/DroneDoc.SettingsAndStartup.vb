@@ -390,7 +390,7 @@ Partial Public Class DroneDoc
     Private Sub WarningBTN_Click(sender As Object, e As EventArgs) Handles WarningBTN.Click
         ' The warning text is shown only when both the direct and the batch attempts failed.
         If Not CMDWithoutBAT And Not CMDWithBAT Then
-            MsgBox("Please contact your IT support:" & vbNewLine & vbNewLine & "The following error was returned while trying to use Command Prompt:" & vbNewLine & warningMSG, 0 + 0, "Command Prompt error (cmd.exe)")
+            MsgBox("Please contact your IT support:" & vbNewLine & vbNewLine & "The following error was returned while trying to use Command Prompt:" & vbNewLine & warningMSG, MsgBoxStyle.OkOnly, "Command Prompt error (cmd.exe)")
         End If
     End Sub
     ''' <summary>
